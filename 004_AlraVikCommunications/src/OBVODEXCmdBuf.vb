@@ -337,9 +337,9 @@ Public Class OBVODEXCmdBuf
                 client.BeginConnect(ipEndPoint, New AsyncCallback(AddressOf ConnectCallback), client)
                 ' Blocks the caller until ConnectCallback signals connectDone.
                 connectDone.WaitOne()
-                pIsConnected = True
+                pIsConnected = client.Connected
             End If
-            Receive(client)
+            If client.Connected Then Receive(client)
 
         Catch ex As Exception
             Me.Disconnect()
@@ -370,7 +370,7 @@ Public Class OBVODEXCmdBuf
                     ' The frame starts with 0xAA, then a length field, then the payload, and
                     ' ends with 0x0D. The length counts the payload plus one for that closing
                     ' byte, so a 2-byte payload carries 3.
-                    cmdStringPost = Chr(Val("&HAA")) & HexToBinary(BinUINT16(cmdStringPost.Length + 1)) & cmdStringPost & Chr(Val("&HD"))
+                    cmdStringPost = Chr(Val("&HAA")) & BinUINT16(cmdStringPost.Length + 1) & cmdStringPost & Chr(Val("&HD"))
                     Send(client, cmdStringPost)
 
                 Case TransferModes.Hexidecimal
@@ -481,6 +481,8 @@ Public Class OBVODEXCmdBuf
         Catch ex As Exception
             RaiseEvent LostCommunications("ConnectCallback->" & ex.ToString)
             Me.Disconnect()
+            ' Connect waits on connectDone, so a failed connection must release it too.
+            connectDone.Set()
         End Try
 
     End Sub 'ConnectCallback
@@ -960,7 +962,7 @@ Public Class OBVODEXCmdBuf
         Try
             Dim numUINT16 As Integer
             Dim numUINT16Hi As Integer
-            numUINT16 = data And Val("&HFFFF")
+            numUINT16 = data And &HFFFF
             numUINT16Hi = data >> 16
             HexUINT32 = (HexUINT16(numUINT16)) & HexUINT16(numUINT16Hi)
 
@@ -1842,13 +1844,13 @@ Public Class OBVODEXCmdBuf
     Public Function ReadINT16() As Integer
         Select Case pTransferMode
             Case TransferModes.ASCII
-                Return ReadDecimalINT8()
+                Return ReadDecimalINT16()
 
             Case TransferModes.Binary
-                Return ReadBinaryINT8()
+                Return ReadBinaryINT16()
 
             Case TransferModes.Hexidecimal
-                Return ReadHexINT8()
+                Return ReadHexINT16()
 
             Case Else
                 Return -1
@@ -1996,10 +1998,11 @@ Public Class OBVODEXCmdBuf
         Dim controlChars() As Char = New Char() {Chr(13), Chr(32)}
         Dim dvalue As Integer
         ' The value runs up to the first CR or space, and Val stops at the first non-numeric
-        ' character, so "12abc " gives 12. With neither character present, Substring(0, -1)
-        ' throws, and this method does not catch it.
+        ' character, so "12abc " gives 12. The value and the CR or space that ends it are
+        ' consumed, so the next read starts at the next value. With neither character present,
+        ' Substring(0, -1) throws, and this method does not catch it.
         dvalue = Val(Trim(pResponseString.Substring(0, pResponseString.IndexOfAny(controlChars))))
-        pResponseString.Remove(0, pResponseString.IndexOfAny(controlChars))
+        pResponseString = pResponseString.Remove(0, pResponseString.IndexOfAny(controlChars) + 1)
         Return dvalue
 
     End Function
