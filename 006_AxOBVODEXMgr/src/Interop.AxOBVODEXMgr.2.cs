@@ -172,6 +172,88 @@ namespace AxOBVODEXMgr
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x6003004b)]
         public virtual extern System.Array GetNetInfo();
+
+        /// <summary>
+        /// Name of the system at index; the wrapper reads it beside get_SysIPAddress after BrowseAck.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(0x68030019)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        public virtual extern string get_SysName([In()] short index);
+
+        /// <summary>
+        /// The properties of _OBVODEXManager, with the DispIds the wrapper gives them.
+        /// </summary>
+        [DispId(1745027099)]
+        public virtual extern short NumSystems { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027098)]
+        public virtual extern CtrlState state { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027086)]
+        public virtual extern int TCPPort { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027085)]
+        public virtual extern int EditTO { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027084)]
+        public virtual extern int DiagMsgTO { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027083)]
+        public virtual extern int BrowseTO { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027082)]
+        public virtual extern int SysFileTO { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027081)]
+        public virtual extern bool EraseFlashOnDwnld { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027080)]
+        public virtual extern string FWKPath { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(1745027079)]
+        public virtual extern CodeType CodeLoading { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027078)]
+        public virtual extern optsNoIgn ProdOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027077)]
+        public virtual extern optsAll EtherTermOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027076)]
+        public virtual extern optsAll ModMasterOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027075)]
+        public virtual extern optsAll BackScriptsOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027074)]
+        public virtual extern optsNoApp TerminalOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027073)]
+        public virtual extern optsNoApp IOParamsOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027072)]
+        public virtual extern optsNoApp SecurityOpts { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        /// <summary>
+        /// The control's events, one per method of __OBVODEXManager. The runtime serves them
+        /// through __OBVODEXManager_EventProvider, as __OBVODEXManager_Event names it.
+        /// </summary>
+        public virtual extern event __OBVODEXManager_BrowseAckEventHandler BrowseAck;
+        public virtual extern event __OBVODEXManager_BrowseNakEventHandler BrowseNak;
+        public virtual extern event __OBVODEXManager_EditSysAckEventHandler EditSysAck;
+        public virtual extern event __OBVODEXManager_EditSysNakEventHandler EditSysNak;
+        public virtual extern event __OBVODEXManager_RestoreSystemFileAckEventHandler RestoreSystemFileAck;
+        public virtual extern event __OBVODEXManager_RestoreSystemFileNakEventHandler RestoreSystemFileNak;
+        public virtual extern event __OBVODEXManager_BackupSystemFileAckEventHandler BackupSystemFileAck;
+        public virtual extern event __OBVODEXManager_BackupSystemFileNakEventHandler BackupSystemFileNak;
+        public virtual extern event __OBVODEXManager_SystemCrashedEventHandler SystemCrashed;
+        public virtual extern event __OBVODEXManager_SystemCrashedWithLogEventHandler SystemCrashedWithLog;
+        public virtual extern event __OBVODEXManager_DiagnosticsAckEventHandler DiagnosticsAck;
+        public virtual extern event __OBVODEXManager_DiagnosticsNakEventHandler DiagnosticsNak;
+        public virtual extern event __OBVODEXManager_FirmwareLoadAckEventHandler FirmwareLoadAck;
+        public virtual extern event __OBVODEXManager_FirmwareLoadNakEventHandler FirmwareLoadNak;
     }
 
     [Guid("038A8219-7861-4D21-B6B5-37FA0E3275D0")]

@@ -91,7 +91,6 @@ namespace AxOBVODEXMgr
     /// list as the interface method.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void __OBVODEXManager_BrowseAckEventHandler([In()] short NumSys);
     
     /// <summary>
@@ -99,8 +98,43 @@ namespace AxOBVODEXMgr
     /// flow back.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(((short)(16)))]
     public delegate void __OBVODEXManager_BrowseNakEventHandler([In()] [Out()] ref short error);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_EditSysAckEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_EditSysNakEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress, [In()] [Out()] ref short error);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_RestoreSystemFileAckEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string IpAddress);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_RestoreSystemFileNakEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string IpAddress, [In()] [Out()] ref short error);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_BackupSystemFileAckEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string IpAddress);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_BackupSystemFileNakEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string IpAddress, [In()] [Out()] ref short error);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_SystemCrashedEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress, [In()] short index);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_SystemCrashedWithLogEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress, [In()] short index, [In()] [MarshalAs(UnmanagedType.BStr)] string log);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_DiagnosticsAckEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_DiagnosticsNakEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress, [In()] [Out()] ref short error);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_FirmwareLoadAckEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress);
+    
+    [ComVisible(false)]
+    public delegate void __OBVODEXManager_FirmwareLoadNakEventHandler([In()] [MarshalAs(UnmanagedType.BStr)] string MACAddress, [In()] [Out()] ref short error);
     
     [Guid("E1122353-7999-40B4-BFAE-1E5C674CB7AA")]
     public enum optsAll
