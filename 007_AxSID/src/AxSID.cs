@@ -7,11 +7,9 @@ namespace AxSID
 	#region ActiveX event delegates
 
 	/// <summary>
-	/// Hidden from the type library and not COM-visible: these delegates exist only for managed
-	/// hosts and must keep the same parameter list, order and ref-ness as the matching __DVTSID
-	/// method.
+	/// Not COM-visible: these delegates exist only for managed hosts and must keep the same
+	/// parameter list, order and ref-ness as the matching __DVTSID method.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_MouseUpEventHandler([In][Out] ref short Button, [In][Out] ref short Shift, [In][Out] ref float x, [In][Out] ref float y);
 
@@ -19,15 +17,12 @@ namespace AxSID
 	/// Button and Shift arrive as 16-bit integers and x and y as single floats, matching MouseDown
 	/// with DispId 1; widening them to int or double would no longer match what the control passes.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_MouseDownEventHandler([In][Out] ref short Button, [In][Out] ref short Shift, [In][Out] ref float x, [In][Out] ref float y);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_InitPropertiesEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_MouseMoveEventHandler([In][Out] ref short Button, [In][Out] ref short Shift, [In][Out] ref float x, [In][Out] ref float y);
 
@@ -35,23 +30,18 @@ namespace AxSID
 	/// PropBag is passed by reference as a COM interface, so a handler could replace the reference
 	/// and the control would see the new one.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_WritePropertiesEventHandler([MarshalAs(UnmanagedType.Interface)] [In][Out] ref VBRUN.PropertyBag PropBag);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_ReadPropertiesEventHandler([MarshalAs(UnmanagedType.Interface)] [In][Out] ref VBRUN.PropertyBag PropBag);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_ClickEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_DragEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnImageEventHandler();
 
@@ -59,7 +49,6 @@ namespace AxSID
 	/// ImageID is a double, not an integer; keep it a double so the value passes through without
 	/// conversion.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnImage2EventHandler([In][Out] ref double ImageID);
 
@@ -67,11 +56,9 @@ namespace AxSID
 	/// ImageInfo is an untyped Array. Its element type and bounds come from the control, so check
 	/// them before indexing.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnImageWithInfoEventHandler([In][Out] ref Array ImageInfo);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnTriggerAckEventHandler();
 
@@ -79,7 +66,6 @@ namespace AxSID
 	/// Every Nak handler receives only a 16-bit error code; the paired Ack handler receives nothing
 	/// or the reply data.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnTriggerNakEventHandler([In][Out] ref short nErrorCode);
 
@@ -88,63 +74,48 @@ namespace AxSID
 	/// whose runtime type has to be inspected. OnProductQueryAck2 carries the same reply with an
 	/// Array instead.
 	/// </summary>
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnProductQueryAckEventHandler([MarshalAs(UnmanagedType.Struct)] [In][Out] ref object m_ProductInfo, [In][Out] ref int NumProducts, [In][Out] ref short CurrentProdID);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnProductQueryAck2EventHandler([In][Out] ref Array m_ProdInfo, [In][Out] ref int NumProducts, [In][Out] ref short CurrentProdID);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnProductQueryNakEventHandler([In][Out] ref short nErrorCode);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnProductSelectAckEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnProductSelectNakEventHandler([In][Out] ref short nErrorCode);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnTriggerModeAckEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnTriggerModeNakEventHandler([In][Out] ref short nErrorCode);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnInspectModeAckEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnInspectModeNakEventHandler([In][Out] ref short nErrorCode);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnPaintEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnConnectEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnRenameSelectedProductAckEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnRenameSelectedProductNakEventHandler([In][Out] ref short nErrorCode);
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnStartStopTaskAckEventHandler();
 
-	[TypeLibType((short)TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public delegate void __DVTSID_OnStartStopTaskNakEventHandler([In][Out] ref short nErrorCode);
 	#endregion

@@ -288,6 +288,151 @@ namespace AxSID
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)]
         public virtual extern object lobyte([System.Runtime.InteropServices.InAttribute()] short wparam);
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027089)]
+        public virtual extern string Version
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027088)]
+        public virtual extern int hdc
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027087)]
+        public virtual extern int hBitmap
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027086)]
+        public virtual extern OrientationEnum Orientation
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027085)]
+        public virtual extern ImageSizeEnum ImageSize
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027084)]
+        public virtual extern CCDSizeEnum CCDSize
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027083)]
+        public virtual extern ResolutionEnum Resolution
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027082)]
+        public virtual extern ColorModeEnum ColorMode
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027081)]
+        public virtual extern MirrorEnum Mirror
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027080)]
+        public virtual extern MarkingEnum Marking
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027079)]
+        public virtual extern bool Enabled
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027078)]
+        public virtual extern short State
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        /// <summary>
+        /// BackColor and ForeColor are OLE colours, which AxHost's GetColorFromOleColor and
+        /// GetOleColorFromColor convert to and from System.Drawing.Color.
+        /// </summary>
+        [System.Runtime.InteropServices.DispIdAttribute(1745027077)]
+        public virtual extern uint BackColor
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027076)]
+        public virtual extern uint ForeColor
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027075)]
+        public virtual extern short BackStyle
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027074)]
+        public virtual extern short BorderStyle
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027073)]
+        public virtual extern int RemotePort
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027072)]
+        public virtual extern string RemoteHost
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [param: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] set;
+        }
+
+        /// <summary>
+        /// The control's events, one per method of __DVTSID, served by __DVTSID_EventProvider as
+        /// __DVTSID_Event names it.
+        /// </summary>
+        public virtual extern event __DVTSID_MouseDownEventHandler MouseDown;
+        public virtual extern event __DVTSID_MouseMoveEventHandler MouseMove;
+        public virtual extern event __DVTSID_MouseUpEventHandler MouseUp;
+        public virtual extern event __DVTSID_ClickEventHandler Click;
+        public virtual extern event __DVTSID_DragEventHandler Drag;
+        public virtual extern event __DVTSID_OnImageEventHandler OnImage;
+        public virtual extern event __DVTSID_OnImage2EventHandler OnImage2;
+        public virtual extern event __DVTSID_OnImageWithInfoEventHandler OnImageWithInfo;
+        public virtual extern event __DVTSID_OnTriggerAckEventHandler OnTriggerAck;
+        public virtual extern event __DVTSID_OnTriggerNakEventHandler OnTriggerNak;
+        public virtual extern event __DVTSID_OnProductQueryAckEventHandler OnProductQueryAck;
+        public virtual extern event __DVTSID_OnProductQueryAck2EventHandler OnProductQueryAck2;
+        public virtual extern event __DVTSID_OnProductQueryNakEventHandler OnProductQueryNak;
+        public virtual extern event __DVTSID_OnProductSelectAckEventHandler OnProductSelectAck;
+        public virtual extern event __DVTSID_OnProductSelectNakEventHandler OnProductSelectNak;
+        public virtual extern event __DVTSID_OnTriggerModeAckEventHandler OnTriggerModeAck;
+        public virtual extern event __DVTSID_OnTriggerModeNakEventHandler OnTriggerModeNak;
+        public virtual extern event __DVTSID_OnInspectModeAckEventHandler OnInspectModeAck;
+        public virtual extern event __DVTSID_OnInspectModeNakEventHandler OnInspectModeNak;
+        public virtual extern event __DVTSID_OnPaintEventHandler OnPaint;
+        public virtual extern event __DVTSID_OnConnectEventHandler OnConnect;
+        public virtual extern event __DVTSID_OnRenameSelectedProductAckEventHandler OnRenameSelectedProductAck;
+        public virtual extern event __DVTSID_OnRenameSelectedProductNakEventHandler OnRenameSelectedProductNak;
+        public virtual extern event __DVTSID_OnStartStopTaskAckEventHandler OnStartStopTaskAck;
+        public virtual extern event __DVTSID_OnStartStopTaskNakEventHandler OnStartStopTaskNak;
+        public virtual extern event __DVTSID_WritePropertiesEventHandler WriteProperties;
+        public virtual extern event __DVTSID_ReadPropertiesEventHandler ReadProperties;
+        public virtual extern event __DVTSID_InitPropertiesEventHandler InitProperties;
     }
 
     /// <summary>
@@ -643,5 +788,120 @@ namespace AxSID
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)]
         object lobyte([System.Runtime.InteropServices.InAttribute()] short wparam);
+
+        /// <summary>
+        /// The properties AxDVTSID reads and writes, with the DispIds the wrapper gives them.
+        /// </summary>
+        [System.Runtime.InteropServices.DispIdAttribute(1745027089)]
+        string Version
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027088)]
+        int hdc
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027087)]
+        int hBitmap
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027086)]
+        OrientationEnum Orientation
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027085)]
+        ImageSizeEnum ImageSize
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027084)]
+        CCDSizeEnum CCDSize
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027083)]
+        ResolutionEnum Resolution
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027082)]
+        ColorModeEnum ColorMode
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027081)]
+        MirrorEnum Mirror
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027080)]
+        MarkingEnum Marking
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027079)]
+        bool Enabled
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027078)]
+        short State
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get;
+        }
+
+        /// <summary>
+        /// BackColor and ForeColor are OLE colours, which AxHost's GetColorFromOleColor and
+        /// GetOleColorFromColor convert to and from System.Drawing.Color.
+        /// </summary>
+        [System.Runtime.InteropServices.DispIdAttribute(1745027077)]
+        uint BackColor
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027076)]
+        uint ForeColor
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027075)]
+        short BackStyle
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027074)]
+        short BorderStyle
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027073)]
+        int RemotePort
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set;
+        }
+
+        [System.Runtime.InteropServices.DispIdAttribute(1745027072)]
+        string RemoteHost
+        {
+            [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] get; [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [param: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] set;
+        }
     }
 }

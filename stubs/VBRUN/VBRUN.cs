@@ -1,0 +1,10 @@
+// Stand-in for the VB6 runtime's type library (VBRUN), which no package registry serves. It
+// declares only the types that the interop parts and their ActiveX wrappers name, with no
+// members, since none is called. On Windows the controls hand over the runtime's own objects.
+namespace VBRUN
+{
+    /// <summary>The property bag a control reads and writes its saved properties through.</summary>
+    public interface PropertyBag
+    {
+    }
+}
