@@ -7,4 +7,14 @@ namespace VBRUN
     public interface PropertyBag
     {
     }
+
+    /// <summary>The data object that OLE drag and drop events carry.</summary>
+    public interface DataObject
+    {
+    }
+
+    /// <summary>The mouse pointer shapes a control can show; no shape is named here.</summary>
+    public enum MousePointerConstants
+    {
+    }
 }
