@@ -193,9 +193,12 @@ Public Class OBVODEXCmdBuf
     Public Function GetResponse() As String
         Dim tmp As String
         ' Trims CR and LF from both ends and clears the stored text, so each response can be
-        ' fetched once. If nothing has arrived, this returns an empty string at once.
-        tmp = Me.pResponseString.Trim(vbCrLf.ToCharArray)
-        Me.pResponseString = String.Empty
+        ' fetched once. If nothing has arrived, this returns an empty string at once. The lock
+        ' keeps ReceiveCallback from appending between the copy and the clear.
+        SyncLock Me
+            tmp = Me.pResponseString.Trim(vbCrLf.ToCharArray)
+            Me.pResponseString = String.Empty
+        End SyncLock
         ' The state returns to Background even when nothing was read.
         Me.pTransferState = TransferStates.Background
         Return tmp
@@ -218,9 +221,11 @@ Public Class OBVODEXCmdBuf
         ' never enters the loop and always throws.
         While System.DateTime.Now.Subtract(startTime).TotalMilliseconds < timeout
             If Me.pResponseString <> String.Empty Then
-                tmp = Me.pResponseString
-                tmp = tmp.Trim(vbCrLf.ToCharArray)
-                Me.pResponseString = String.Empty
+                SyncLock Me
+                    tmp = Me.pResponseString
+                    tmp = tmp.Trim(vbCrLf.ToCharArray)
+                    Me.pResponseString = String.Empty
+                End SyncLock
                 Me.pTransferState = TransferStates.Background
                 Exit While
             End If
@@ -260,12 +265,13 @@ Public Class OBVODEXCmdBuf
 
 #Region "IDisposable Support"
     ''' <summary>
-    ''' Dispose method. Releases the reference to the socket.
+    ''' Dispose method. Shuts down and closes the socket and releases the reference to it.
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' Only drops the reference. The socket is neither shut down nor closed here, and a
-        ' later Disconnect does nothing because client is Nothing.
+        ' A later Disconnect does nothing because client is Nothing.
+        Me.Disconnect()
+        If client IsNot Nothing Then client.Close()
         client = Nothing
     End Sub
 
@@ -322,26 +328,28 @@ Public Class OBVODEXCmdBuf
             Dim ipHostInfo As System.Net.IPAddress
             Dim ipEndPoint As System.Net.IPEndPoint
 
-            ' Create a TCP/IP socket.
-            client = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp)
+            ' Create a TCP/IP socket. A connected instance keeps its socket and its receive.
+            If (Me.IsConnected = False) Then client = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp)
 
             ' pIPAddress must be an IP address literal, since IPAddress.Parse does no name
             ' lookup and the socket is IPv4. A host name throws here, and the Catch below
-            ' turns that into a Disconnect with no event.
+            ' raises LostCommunications and disconnects.
             ipHostInfo = System.Net.IPAddress.Parse(pIPAddress)
             ' Port and IPAddress are read at this point, so changing them after Connect has no
             ' effect until the next Connect.
             ipEndPoint = New System.Net.IPEndPoint(ipHostInfo, Me.Port)
 
             If (Me.IsConnected = False) Then
+                connectDone.Reset()
                 client.BeginConnect(ipEndPoint, New AsyncCallback(AddressOf ConnectCallback), client)
                 ' Blocks the caller until ConnectCallback signals connectDone.
                 connectDone.WaitOne()
                 pIsConnected = client.Connected
+                If client.Connected Then Receive(client)
             End If
-            If client.Connected Then Receive(client)
 
         Catch ex As Exception
+            RaiseEvent LostCommunications("Connect->" & ex.ToString)
             Me.Disconnect()
         End Try
 
@@ -358,6 +366,7 @@ Public Class OBVODEXCmdBuf
         Dim ErrorChars() As Char = New Char() {Chr(13), Chr(13), Chr(10), " "c, "0"c}
         Dim rangeSplit() As String
         Try
+            sendDone.Reset()
 
             Select Case Me.pTransferMode
                 Case TransferModes.Binary ' binary transfer mode
@@ -539,7 +548,9 @@ Public Class OBVODEXCmdBuf
                     ' GetResponse trims both away.
                     StartResponseLoc = state.sb.ToString.IndexOfAny(pCharsEndResponse)
                     While (StartResponseLoc >= 0)
-                        pResponseString &= state.sb.ToString(0, StartResponseLoc + 1)
+                        SyncLock Me
+                            pResponseString &= state.sb.ToString(0, StartResponseLoc + 1)
+                        End SyncLock
                         state.sb.Remove(0, StartResponseLoc + 1)
                         RaiseEvent ResponseAvailable()
                         ' The signal is to start a receive operation
@@ -991,8 +1002,8 @@ Public Class OBVODEXCmdBuf
     ''' <returns>This method will return a value in hex.</returns>
     ''' <remarks></remarks>
     Public Function HexUINT8(ByVal data As Integer) As String
-        ' Uses the same four-digit format as HexUINT16, so 10 gives "000A".
-        Return data.ToString("X4")
+        ' Two digits, so 10 gives "0A".
+        Return data.ToString("X2")
     End Function
 
     ''' <summary>
@@ -1640,9 +1651,8 @@ Public Class OBVODEXCmdBuf
         ' hold, so what is queued matches what Send will put on the wire.
         Dim ByteArray() As Byte = System.Text.Encoding.Default.GetBytes(str)
         pOutBuffer.Append(System.Text.Encoding.Default.GetString(ByteArray, 0, ByteArray.Length))
-        ' Sends only when CR appears after the first character. A CR at index 0 is queued
-        ' without sending.
-        If str.IndexOf(Chr(13)) > 0 Then WriteBuffer()
+        ' Sends the whole buffer when the string holds a CR anywhere.
+        If str.IndexOf(Chr(13)) >= 0 Then WriteBuffer()
     End Function
 
     Private Function WriteChar(ByVal c As Char) As Integer
@@ -1766,19 +1776,19 @@ Public Class OBVODEXCmdBuf
     End Function
 
     Private Function WriteHexINT16(ByVal data As Integer) As Integer
-        pOutBuffer.Append(data.ToString("X2"))
+        pOutBuffer.Append(data.ToString("X4"))
     End Function
 
     Private Function WriteHexINT32(ByVal data As Integer) As Integer
-        pOutBuffer.Append(data.ToString("X4"))
+        pOutBuffer.Append(data.ToString("X8"))
     End Function
 
     Private Function WriteHexFLOAT32(ByVal data As Integer) As Integer
-        pOutBuffer.Append(data.ToString("X4"))
+        pOutBuffer.Append(data.ToString("X8"))
     End Function
 
     Private Function WriteHexFLOAT64(ByVal data As Integer) As Integer
-        pOutBuffer.Append(data.ToString("X8"))
+        pOutBuffer.Append(data.ToString("X16"))
     End Function
 
 #End Region 'Supporting Subs

@@ -81,6 +81,38 @@ Public Class OBVODEXCmdBufTests
     End Sub
 
     <Fact>
+    Public Sub Connect_WhileConnected_KeepsTheConnection_AndConnectsAgainAfterDisconnect()
+        Dim buf As OBVODEXCmdBuf = Connected(OBVODEXCmdBuf.ChannelType.Foreground)
+        buf.Connect()
+        buf.SendCommand("GET X")
+        Assert.Equal("GET X !", buf.GetResponse(Wait))
+
+        buf.Disconnect()
+        buf.Connect()
+        Assert.True(buf.IsConnected)
+        buf.SendCommand("GET Y")
+        Assert.Equal("GET Y !", buf.GetResponse(Wait))
+        buf.Disconnect()
+    End Sub
+
+    <Fact>
+    Public Sub Dispose_EndsTheConnection()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Try
+            Dim buf As New OBVODEXCmdBuf(OBVODEXCmdBuf.ChannelType.Foreground, "127.0.0.1", CType(listener.LocalEndpoint, IPEndPoint).Port)
+            buf.Connect()
+            Using peer As TcpClient = listener.AcceptTcpClient()
+                peer.ReceiveTimeout = Wait
+                buf.Dispose()
+                Assert.Equal(0, peer.GetStream().Read(New Byte(0) {}, 0, 1))
+            End Using
+        Finally
+            listener.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SendCommand_Ascii_PutsHashTextCrLfOnTheWire()
         Dim bytes() As Byte = Wire(OBVODEXCmdBuf.ChannelType.Foreground, 8, Sub(buf) buf.SendCommand("GET X"))
         Assert.Equal("#GET X" & vbCrLf, Encoding.ASCII.GetString(bytes))
