@@ -88,7 +88,7 @@ namespace CCRIPAddress6
         {
             lock (this)
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers?.Count ?? 0;
                 for (int index = 0; index < count; index++)
                 {
                     __branorenIPAddress_SinkHelper sinkHelper = (__branorenIPAddress_SinkHelper)m_aEventSinkHelpers[index];

@@ -43,7 +43,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -117,7 +117,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -174,7 +174,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -231,7 +231,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -289,7 +289,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -346,7 +346,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -404,7 +404,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -462,7 +462,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -520,7 +520,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -578,7 +578,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -635,7 +635,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -692,7 +692,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -749,7 +749,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
@@ -806,7 +806,7 @@ namespace AxOBVODEXMgr
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
 					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];

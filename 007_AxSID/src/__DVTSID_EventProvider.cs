@@ -98,8 +98,9 @@ namespace AxSID
             lock (this)
             {
                 // Count is read before any removal. "count <= 1" therefore means the helper being
-                // removed was the only one left.
-                int count = m_aEventSinkHelpers.Count;
+                // removed was the only one left. Before the first add, or after the last remove,
+                // there is no list, count is 0 and nothing changes.
+                int count = m_aEventSinkHelpers?.Count ?? 0;
                 for (int index = 0; index < count; index++)
                 {
                     __DVTSID_SinkHelper sinkHelper = (__DVTSID_SinkHelper)m_aEventSinkHelpers[index];
