@@ -97,19 +97,8 @@ Public Class OBVODEXCmdBufTests
 
     <Fact>
     Public Sub Dispose_EndsTheConnection()
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        Try
-            Dim buf As New OBVODEXCmdBuf(OBVODEXCmdBuf.ChannelType.Foreground, "127.0.0.1", CType(listener.LocalEndpoint, IPEndPoint).Port)
-            buf.Connect()
-            Using peer As TcpClient = listener.AcceptTcpClient()
-                peer.ReceiveTimeout = Wait
-                buf.Dispose()
-                Assert.Equal(0, peer.GetStream().Read(New Byte(0) {}, 0, 1))
-            End Using
-        Finally
-            listener.Stop()
-        End Try
+        ' The peer reads the end of the stream, not a timeout.
+        Assert.Empty(Wire(OBVODEXCmdBuf.ChannelType.Foreground, 1, Sub(buf) buf.Dispose()))
     End Sub
 
     <Fact>
