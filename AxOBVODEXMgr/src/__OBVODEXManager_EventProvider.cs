@@ -1,124 +1,882 @@
 namespace AxOBVODEXMgr
 {
-	/// <summary>
-	/// The part of the event provider that joins it to __OBVODEXManager_Event: each event forwards
-	/// to the add_X and remove_X method of the same name, and Finalize releases what the
-	/// subscriptions hold.
-	/// </summary>
-	internal sealed partial class __OBVODEXManager_EventProvider
+	internal sealed partial class __OBVODEXManager_EventProvider : AxOBVODEXMgr.__OBVODEXManager_Event, System.IDisposable
 	{
-		event __OBVODEXManager_BrowseAckEventHandler __OBVODEXManager_Event.BrowseAck
-		{
-			add { add_BrowseAck(value); }
-			remove { remove_BrowseAck(value); }
-		}
-
-		event __OBVODEXManager_BrowseNakEventHandler __OBVODEXManager_Event.BrowseNak
-		{
-			add { add_BrowseNak(value); }
-			remove { remove_BrowseNak(value); }
-		}
-
-		event __OBVODEXManager_EditSysAckEventHandler __OBVODEXManager_Event.EditSysAck
-		{
-			add { add_EditSysAck(value); }
-			remove { remove_EditSysAck(value); }
-		}
-
-		event __OBVODEXManager_EditSysNakEventHandler __OBVODEXManager_Event.EditSysNak
-		{
-			add { add_EditSysNak(value); }
-			remove { remove_EditSysNak(value); }
-		}
-
-		event __OBVODEXManager_RestoreSystemFileAckEventHandler __OBVODEXManager_Event.RestoreSystemFileAck
-		{
-			add { add_RestoreSystemFileAck(value); }
-			remove { remove_RestoreSystemFileAck(value); }
-		}
-
-		event __OBVODEXManager_RestoreSystemFileNakEventHandler __OBVODEXManager_Event.RestoreSystemFileNak
-		{
-			add { add_RestoreSystemFileNak(value); }
-			remove { remove_RestoreSystemFileNak(value); }
-		}
-
-		event __OBVODEXManager_BackupSystemFileAckEventHandler __OBVODEXManager_Event.BackupSystemFileAck
-		{
-			add { add_BackupSystemFileAck(value); }
-			remove { remove_BackupSystemFileAck(value); }
-		}
-
-		event __OBVODEXManager_BackupSystemFileNakEventHandler __OBVODEXManager_Event.BackupSystemFileNak
-		{
-			add { add_BackupSystemFileNak(value); }
-			remove { remove_BackupSystemFileNak(value); }
-		}
-
-		event __OBVODEXManager_SystemCrashedEventHandler __OBVODEXManager_Event.SystemCrashed
-		{
-			add { add_SystemCrashed(value); }
-			remove { remove_SystemCrashed(value); }
-		}
-
-		event __OBVODEXManager_SystemCrashedWithLogEventHandler __OBVODEXManager_Event.SystemCrashedWithLog
-		{
-			add { add_SystemCrashedWithLog(value); }
-			remove { remove_SystemCrashedWithLog(value); }
-		}
-
-		event __OBVODEXManager_DiagnosticsAckEventHandler __OBVODEXManager_Event.DiagnosticsAck
-		{
-			add { add_DiagnosticsAck(value); }
-			remove { remove_DiagnosticsAck(value); }
-		}
-
-		event __OBVODEXManager_DiagnosticsNakEventHandler __OBVODEXManager_Event.DiagnosticsNak
-		{
-			add { add_DiagnosticsNak(value); }
-			remove { remove_DiagnosticsNak(value); }
-		}
-
-		event __OBVODEXManager_FirmwareLoadAckEventHandler __OBVODEXManager_Event.FirmwareLoadAck
-		{
-			add { add_FirmwareLoadAck(value); }
-			remove { remove_FirmwareLoadAck(value); }
-		}
-
-		event __OBVODEXManager_FirmwareLoadNakEventHandler __OBVODEXManager_Event.FirmwareLoadNak
-		{
-			add { add_FirmwareLoadNak(value); }
-			remove { remove_FirmwareLoadNak(value); }
-		}
-
 		/// <summary>
-		/// Called by Dispose. Unadvises every sink helper still connected and releases the
-		/// connection point, under the same lock as the add and remove methods. Nothing is thrown
-		/// out of it: the control may already be gone when the provider is disposed.
+		/// Each call adds a separate subscription, even for a handler that is already added.
 		/// </summary>
-		public void Finalize()
+		public void add_FirmwareLoadNak(__OBVODEXManager_FirmwareLoadNakEventHandler handler)
 		{
+			// Enter sits outside the try, so Exit in finally runs only when the lock was taken.
+			// The lock on this serializes every add and remove, since they all share
+			// m_ConnectionPoint and m_aEventSinkHelpers.
 			System.Threading.Monitor.Enter((object)this);
 			try
 			{
-				if (m_ConnectionPoint != null)
+				if (m_ConnectionPoint == null)
 				{
-					int count = m_aEventSinkHelpers.Count;
-					for (int i = 0; i < count; i++)
-					{
-						__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
-					}
-					System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+					// Runs on the first subscription, and again after the last one was removed,
+					// because removal nulls m_ConnectionPoint.
+					this.Init();
 				}
-			}
-			catch (System.Exception)
-			{
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				// Each subscription gets its own sink helper and its own Advise. The helper joins
+				// the list only after Advise returns, so if Advise throws, the list is unchanged.
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				// The remove methods need this cookie to Unadvise the helper.
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
 			}
 			finally
 			{
 				System.Threading.Monitor.Exit((object)this);
 			}
 		}
+
+		/// <summary>
+		/// Removes one subscription of handler, the first helper found holding it.
+		/// </summary>
+		public void remove_FirmwareLoadNak(__OBVODEXManager_FirmwareLoadNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					// The list is shared by all events, and each helper has only the delegate
+					// field set by its own add method, so the null check skips helpers of other
+					// events. Equals matches delegates with the same target and method, so a
+					// different delegate instance for the same method still matches. If nothing
+					// matches, the call changes nothing.
+					if (__OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate != null && __OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						// The cookie saved at Advise time identifies this helper's own advise, so
+						// unadvising it leaves the other helpers connected.
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						// count was read before RemoveAt and covers the helpers of every event on
+						// this provider. So count <= 1 means this was the last subscription of any
+						// kind. Only then is the connection point released, and the next add calls
+						// Init again.
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							// The list is nulled together with the connection point to keep the
+							// two in step. The add methods test only m_ConnectionPoint and rely on
+							// Init to recreate both.
+							m_aEventSinkHelpers = null;
+						}
+						// Stop at the first match, because RemoveAt has shifted later entries down
+						// and count is now stale. One call removes one subscription, so a handler
+						// added twice needs two removes.
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_FirmwareLoadAckDelegate.
+		/// </summary>
+		public void add_FirmwareLoadAck(__OBVODEXManager_FirmwareLoadAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_FirmwareLoadAckDelegate.
+		/// </summary>
+		public void remove_FirmwareLoadAck(__OBVODEXManager_FirmwareLoadAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate != null && __OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_DiagnosticsNakDelegate.
+		/// </summary>
+		public void add_DiagnosticsNak(__OBVODEXManager_DiagnosticsNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_DiagnosticsNakDelegate.
+		/// </summary>
+		public void remove_DiagnosticsNak(__OBVODEXManager_DiagnosticsNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate != null && __OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_DiagnosticsAckDelegate.
+		/// </summary>
+		public void add_DiagnosticsAck(__OBVODEXManager_DiagnosticsAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_DiagnosticsAckDelegate.
+		/// </summary>
+		public void remove_DiagnosticsAck(__OBVODEXManager_DiagnosticsAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate != null && __OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in
+		/// m_SystemCrashedWithLogDelegate.
+		/// </summary>
+		public void add_SystemCrashedWithLog(__OBVODEXManager_SystemCrashedWithLogEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_SystemCrashedWithLogDelegate.
+		/// </summary>
+		public void remove_SystemCrashedWithLog(__OBVODEXManager_SystemCrashedWithLogEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate != null && __OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_SystemCrashedDelegate.
+		/// </summary>
+		public void add_SystemCrashed(__OBVODEXManager_SystemCrashedEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_SystemCrashedDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_SystemCrashedDelegate.
+		/// </summary>
+		public void remove_SystemCrashed(__OBVODEXManager_SystemCrashedEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_SystemCrashedDelegate != null && __OBVODEXManager_SinkHelper.m_SystemCrashedDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in
+		/// m_BackupSystemFileNakDelegate.
+		/// </summary>
+		public void add_BackupSystemFileNak(__OBVODEXManager_BackupSystemFileNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_BackupSystemFileNakDelegate.
+		/// </summary>
+		public void remove_BackupSystemFileNak(__OBVODEXManager_BackupSystemFileNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate != null && __OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in
+		/// m_BackupSystemFileAckDelegate.
+		/// </summary>
+		public void add_BackupSystemFileAck(__OBVODEXManager_BackupSystemFileAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_BackupSystemFileAckDelegate.
+		/// </summary>
+		public void remove_BackupSystemFileAck(__OBVODEXManager_BackupSystemFileAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate != null && __OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in
+		/// m_RestoreSystemFileNakDelegate.
+		/// </summary>
+		public void add_RestoreSystemFileNak(__OBVODEXManager_RestoreSystemFileNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_RestoreSystemFileNakDelegate.
+		/// </summary>
+		public void remove_RestoreSystemFileNak(__OBVODEXManager_RestoreSystemFileNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate != null && __OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in
+		/// m_RestoreSystemFileAckDelegate.
+		/// </summary>
+		public void add_RestoreSystemFileAck(__OBVODEXManager_RestoreSystemFileAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_RestoreSystemFileAckDelegate.
+		/// </summary>
+		public void remove_RestoreSystemFileAck(__OBVODEXManager_RestoreSystemFileAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate != null && __OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_EditSysNakDelegate.
+		/// </summary>
+		public void add_EditSysNak(__OBVODEXManager_EditSysNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_EditSysNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_EditSysNakDelegate.
+		/// </summary>
+		public void remove_EditSysNak(__OBVODEXManager_EditSysNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_EditSysNakDelegate != null && __OBVODEXManager_SinkHelper.m_EditSysNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_EditSysAckDelegate.
+		/// </summary>
+		public void add_EditSysAck(__OBVODEXManager_EditSysAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_EditSysAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_EditSysAckDelegate.
+		/// </summary>
+		public void remove_EditSysAck(__OBVODEXManager_EditSysAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_EditSysAckDelegate != null && __OBVODEXManager_SinkHelper.m_EditSysAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_BrowseNakDelegate.
+		/// </summary>
+		public void add_BrowseNak(__OBVODEXManager_BrowseNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_BrowseNakDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_BrowseNakDelegate.
+		/// </summary>
+		public void remove_BrowseNak(__OBVODEXManager_BrowseNakEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_BrowseNakDelegate != null && __OBVODEXManager_SinkHelper.m_BrowseNakDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as add_FirmwareLoadNak, recording the handler in m_BrowseAckDelegate.
+		/// </summary>
+		public void add_BrowseAck(__OBVODEXManager_BrowseAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				if (m_ConnectionPoint == null)
+				{
+					this.Init();
+				}
+				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				int pdwCookie = 0;
+				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
+				__OBVODEXManager_SinkHelper.m_BrowseAckDelegate = handler;
+				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Same steps as remove_FirmwareLoadNak, matching on m_BrowseAckDelegate.
+		/// </summary>
+		public void remove_BrowseAck(__OBVODEXManager_BrowseAckEventHandler handler)
+		{
+			System.Threading.Monitor.Enter((object)this);
+			try
+			{
+				int count = m_aEventSinkHelpers?.Count ?? 0;
+				for (int i = 0; i < count; i++)
+				{
+					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (__OBVODEXManager_SinkHelper.m_BrowseAckDelegate != null && __OBVODEXManager_SinkHelper.m_BrowseAckDelegate.Equals(handler))
+					{
+						m_aEventSinkHelpers.RemoveAt(i);
+						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						if (count <= 1)
+						{
+							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							m_ConnectionPoint = null;
+							m_aEventSinkHelpers = null;
+						}
+						break;
+					}
+				}
+			}
+			finally
+			{
+				System.Threading.Monitor.Exit((object)this);
+			}
+		}
+
+		/// <summary>
+		/// Looks up the connection point for the event interface named by riid and starts an empty
+		/// helper list. Both fields are replaced together.
+		/// </summary>
+		private void Init()
+		{
+			System.Runtime.InteropServices.UCOMIConnectionPoint pp = null;
+			System.Guid riid = new System.Guid(new byte[16] { 125, 124, 105, 162, 213, 187, 116, 77, 163, 29, 48, 117, 148, 121, 76, 119 });
+			// A failing HRESULT surfaces here as an exception before either field is assigned, so
+			// m_ConnectionPoint stays null and the next add tries Init again.
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pp);
+			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)pp;
+			// A fresh list is made on every Init, since the last removal drops the old one.
+			m_aEventSinkHelpers = new System.Collections.ArrayList();
+		}
+
+		public __OBVODEXManager_EventProvider(object connectionPointContainerObject)
+		{
+			// The cast queries the object for the container interface and throws
+			// InvalidCastException if it is absent. No connection is made until the first handler
+			// is added.
+			m_ConnectionPointContainer = (System.Runtime.InteropServices.UCOMIConnectionPointContainer)connectionPointContainerObject;
+		}
+
+		public void Dispose()
+		{
+			// Runs the finalization cleanup now; SuppressFinalize then keeps the garbage collector
+			// from running it a second time.
+			Finalize();
+			System.GC.SuppressFinalize(this);
+		}
+
+		/// <summary>
+		/// The source of the connection point, set once by the constructor.
+		/// </summary>
+		private System.Runtime.InteropServices.UCOMIConnectionPointContainer m_ConnectionPointContainer;
+
+		/// <summary>
+		/// Holds the sink helpers of all events, one per subscription. It is null whenever
+		/// m_ConnectionPoint is null.
+		/// </summary>
+		private System.Collections.ArrayList m_aEventSinkHelpers;
+
+		/// <summary>
+		/// Null until the first add and again after the last remove. The add methods treat null as
+		/// the sign that Init must run.
+		/// </summary>
+		private System.Runtime.InteropServices.UCOMIConnectionPoint m_ConnectionPoint;
 	}
 }
