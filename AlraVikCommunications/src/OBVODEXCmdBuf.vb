@@ -90,7 +90,7 @@ Public Class OBVODEXCmdBuf
 
 #End Region 'Constructors  
 
-#Region "OBVODEX Proportieks"
+#Region "OBVODEX Properties"
 
     Private pTransferMode As TransferModes = TransferModes.ASCII ' varible to hold the current transfer mode
     Private pTransferState As TransferStates = TransferStates.Background
