@@ -98,7 +98,7 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void Finalize()
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint != null)
@@ -106,10 +106,10 @@ namespace AxOBVODEXMgr
 					int count = m_aEventSinkHelpers.Count;
 					for (int i = 0; i < count; i++)
 					{
-						__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 					}
-					System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+					System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 				}
 			}
 			catch (System.Exception)
@@ -117,7 +117,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 	}

@@ -10,7 +10,7 @@ namespace AxOBVODEXMgr
 			// Enter sits outside the try, so Exit in finally runs only when the lock was taken.
 			// The lock on this serializes every add and remove, since they all share
 			// m_ConnectionPoint and m_aEventSinkHelpers.
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
@@ -19,19 +19,19 @@ namespace AxOBVODEXMgr
 					// because removal nulls m_ConnectionPoint.
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
 				// Each subscription gets its own sink helper and its own Advise. The helper joins
 				// the list only after Advise returns, so if Advise throws, the list is unchanged.
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
 				// The remove methods need this cookie to Unadvise the helper.
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_FirmwareLoadNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -40,31 +40,31 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_FirmwareLoadNak(__OBVODEXManager_FirmwareLoadNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
 					// The list is shared by all events, and each helper has only the delegate
 					// field set by its own add method, so the null check skips helpers of other
 					// events. Equals matches delegates with the same target and method, so a
 					// different delegate instance for the same method still matches. If nothing
 					// matches, the call changes nothing.
-					if (__OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate != null && __OBVODEXManager_SinkHelper.m_FirmwareLoadNakDelegate.Equals(handler))
+					if (sinkHelper.m_FirmwareLoadNakDelegate != null && sinkHelper.m_FirmwareLoadNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 						// The cookie saved at Advise time identifies this helper's own advise, so
 						// unadvising it leaves the other helpers connected.
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						// count was read before RemoveAt and covers the helpers of every event on
 						// this provider. So count <= 1 means this was the last subscription of any
 						// kind. Only then is the connection point released, and the next add calls
 						// Init again.
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							// The list is nulled together with the connection point to keep the
 							// two in step. The add methods test only m_ConnectionPoint and rely on
@@ -80,7 +80,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -89,23 +89,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_FirmwareLoadAck(__OBVODEXManager_FirmwareLoadAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_FirmwareLoadAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -114,20 +114,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_FirmwareLoadAck(__OBVODEXManager_FirmwareLoadAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate != null && __OBVODEXManager_SinkHelper.m_FirmwareLoadAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_FirmwareLoadAckDelegate != null && sinkHelper.m_FirmwareLoadAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -137,7 +137,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -146,23 +146,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_DiagnosticsNak(__OBVODEXManager_DiagnosticsNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_DiagnosticsNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -171,20 +171,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_DiagnosticsNak(__OBVODEXManager_DiagnosticsNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate != null && __OBVODEXManager_SinkHelper.m_DiagnosticsNakDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_DiagnosticsNakDelegate != null && sinkHelper.m_DiagnosticsNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -194,7 +194,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -203,23 +203,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_DiagnosticsAck(__OBVODEXManager_DiagnosticsAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_DiagnosticsAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -228,20 +228,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_DiagnosticsAck(__OBVODEXManager_DiagnosticsAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate != null && __OBVODEXManager_SinkHelper.m_DiagnosticsAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_DiagnosticsAckDelegate != null && sinkHelper.m_DiagnosticsAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -251,7 +251,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -261,23 +261,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_SystemCrashedWithLog(__OBVODEXManager_SystemCrashedWithLogEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_SystemCrashedWithLogDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -286,20 +286,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_SystemCrashedWithLog(__OBVODEXManager_SystemCrashedWithLogEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate != null && __OBVODEXManager_SinkHelper.m_SystemCrashedWithLogDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_SystemCrashedWithLogDelegate != null && sinkHelper.m_SystemCrashedWithLogDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -309,7 +309,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -318,23 +318,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_SystemCrashed(__OBVODEXManager_SystemCrashedEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_SystemCrashedDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_SystemCrashedDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -343,20 +343,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_SystemCrashed(__OBVODEXManager_SystemCrashedEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_SystemCrashedDelegate != null && __OBVODEXManager_SinkHelper.m_SystemCrashedDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_SystemCrashedDelegate != null && sinkHelper.m_SystemCrashedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -366,7 +366,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -376,23 +376,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_BackupSystemFileNak(__OBVODEXManager_BackupSystemFileNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_BackupSystemFileNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -401,20 +401,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_BackupSystemFileNak(__OBVODEXManager_BackupSystemFileNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate != null && __OBVODEXManager_SinkHelper.m_BackupSystemFileNakDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_BackupSystemFileNakDelegate != null && sinkHelper.m_BackupSystemFileNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -424,7 +424,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -434,23 +434,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_BackupSystemFileAck(__OBVODEXManager_BackupSystemFileAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_BackupSystemFileAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -459,20 +459,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_BackupSystemFileAck(__OBVODEXManager_BackupSystemFileAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate != null && __OBVODEXManager_SinkHelper.m_BackupSystemFileAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_BackupSystemFileAckDelegate != null && sinkHelper.m_BackupSystemFileAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -482,7 +482,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -492,23 +492,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_RestoreSystemFileNak(__OBVODEXManager_RestoreSystemFileNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_RestoreSystemFileNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -517,20 +517,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_RestoreSystemFileNak(__OBVODEXManager_RestoreSystemFileNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate != null && __OBVODEXManager_SinkHelper.m_RestoreSystemFileNakDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_RestoreSystemFileNakDelegate != null && sinkHelper.m_RestoreSystemFileNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -540,7 +540,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -550,23 +550,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_RestoreSystemFileAck(__OBVODEXManager_RestoreSystemFileAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_RestoreSystemFileAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -575,20 +575,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_RestoreSystemFileAck(__OBVODEXManager_RestoreSystemFileAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate != null && __OBVODEXManager_SinkHelper.m_RestoreSystemFileAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_RestoreSystemFileAckDelegate != null && sinkHelper.m_RestoreSystemFileAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -598,7 +598,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -607,23 +607,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_EditSysNak(__OBVODEXManager_EditSysNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_EditSysNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_EditSysNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -632,20 +632,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_EditSysNak(__OBVODEXManager_EditSysNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_EditSysNakDelegate != null && __OBVODEXManager_SinkHelper.m_EditSysNakDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_EditSysNakDelegate != null && sinkHelper.m_EditSysNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -655,7 +655,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -664,23 +664,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_EditSysAck(__OBVODEXManager_EditSysAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_EditSysAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_EditSysAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -689,20 +689,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_EditSysAck(__OBVODEXManager_EditSysAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_EditSysAckDelegate != null && __OBVODEXManager_SinkHelper.m_EditSysAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_EditSysAckDelegate != null && sinkHelper.m_EditSysAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -712,7 +712,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -721,23 +721,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_BrowseNak(__OBVODEXManager_BrowseNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_BrowseNakDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_BrowseNakDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -746,20 +746,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_BrowseNak(__OBVODEXManager_BrowseNakEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_BrowseNakDelegate != null && __OBVODEXManager_SinkHelper.m_BrowseNakDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_BrowseNakDelegate != null && sinkHelper.m_BrowseNakDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -769,7 +769,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -778,23 +778,23 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void add_BrowseAck(__OBVODEXManager_BrowseAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				if (m_ConnectionPoint == null)
 				{
 					this.Init();
 				}
-				__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = new __OBVODEXManager_SinkHelper();
+				__OBVODEXManager_SinkHelper sinkHelper = new __OBVODEXManager_SinkHelper();
 				int pdwCookie = 0;
-				m_ConnectionPoint.Advise(__OBVODEXManager_SinkHelper, out pdwCookie);
-				__OBVODEXManager_SinkHelper.m_dwCookie = pdwCookie;
-				__OBVODEXManager_SinkHelper.m_BrowseAckDelegate = handler;
-				m_aEventSinkHelpers.Add(__OBVODEXManager_SinkHelper);
+				m_ConnectionPoint.Advise(sinkHelper, out pdwCookie);
+				sinkHelper.m_dwCookie = pdwCookie;
+				sinkHelper.m_BrowseAckDelegate = handler;
+				m_aEventSinkHelpers.Add(sinkHelper);
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -803,20 +803,20 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		public void remove_BrowseAck(__OBVODEXManager_BrowseAckEventHandler handler)
 		{
-			System.Threading.Monitor.Enter((object)this);
+			System.Threading.Monitor.Enter(this);
 			try
 			{
 				int count = m_aEventSinkHelpers?.Count ?? 0;
 				for (int i = 0; i < count; i++)
 				{
-					__OBVODEXManager_SinkHelper __OBVODEXManager_SinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
-					if (__OBVODEXManager_SinkHelper.m_BrowseAckDelegate != null && __OBVODEXManager_SinkHelper.m_BrowseAckDelegate.Equals(handler))
+					__OBVODEXManager_SinkHelper sinkHelper = (__OBVODEXManager_SinkHelper)m_aEventSinkHelpers[i];
+					if (sinkHelper.m_BrowseAckDelegate != null && sinkHelper.m_BrowseAckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
-						m_ConnectionPoint.Unadvise(__OBVODEXManager_SinkHelper.m_dwCookie);
+						m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
 						if (count <= 1)
 						{
-							System.Runtime.InteropServices.Marshal.ReleaseComObject((object)m_ConnectionPoint);
+							System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 						}
@@ -826,7 +826,7 @@ namespace AxOBVODEXMgr
 			}
 			finally
 			{
-				System.Threading.Monitor.Exit((object)this);
+				System.Threading.Monitor.Exit(this);
 			}
 		}
 
@@ -836,12 +836,12 @@ namespace AxOBVODEXMgr
 		/// </summary>
 		private void Init()
 		{
-			System.Runtime.InteropServices.UCOMIConnectionPoint pp = null;
+			System.Runtime.InteropServices.UCOMIConnectionPoint connectionPoint = null;
 			System.Guid riid = new System.Guid(new byte[16] { 125, 124, 105, 162, 213, 187, 116, 77, 163, 29, 48, 117, 148, 121, 76, 119 });
 			// A failing HRESULT surfaces here as an exception before either field is assigned, so
 			// m_ConnectionPoint stays null and the next add tries Init again.
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)pp;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionPoint);
+			m_ConnectionPoint = connectionPoint;
 			// A fresh list is made on every Init, since the last removal drops the old one.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}

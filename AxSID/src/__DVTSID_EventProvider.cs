@@ -27,34 +27,34 @@ namespace AxSID
         #region Init()
         private void Init()
         {
-            #region cTrashConnectionPoint
-            UCOMIConnectionPoint cTrashConnectionPoint = null;
-            #endregion //cTrashConnectionPoint
+            #region connectionPoint
+            UCOMIConnectionPoint connectionPoint = null;
+            #endregion //connectionPoint
 
             #region cGuid
             Guid cGuid = new System.Guid(new byte[] {
-                                                        (byte)86,
-                                                        (byte)91,
-                                                        (byte)143,
-                                                        (byte)91,
-                                                        (byte)240,
-                                                        (byte)70,
-                                                        (byte)40,
-                                                        (byte)73,
-                                                        (byte)150,
-                                                        (byte)165,
-                                                        (byte)46,
-                                                        (byte)55,
-                                                        (byte)233,
-                                                        (byte)224,
-                                                        (byte)116,
-                                                        (byte)88});
+                                                        86,
+                                                        91,
+                                                        143,
+                                                        91,
+                                                        240,
+                                                        70,
+                                                        40,
+                                                        73,
+                                                        150,
+                                                        165,
+                                                        46,
+                                                        55,
+                                                        233,
+                                                        224,
+                                                        116,
+                                                        88});
             #endregion //cGuid
 
             // The connection point is found by the event interface's GUID on the control's
             // container. Every sink helper is advised on this one point.
-            m_ConnectionPointContainer.FindConnectionPoint(ref cGuid, out cTrashConnectionPoint);
-            m_ConnectionPoint = (UCOMIConnectionPoint)cTrashConnectionPoint;
+            m_ConnectionPointContainer.FindConnectionPoint(ref cGuid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
 
             // Each Init starts an empty list, replacing the one cleared when the last handler was
             // removed.
