@@ -17,32 +17,32 @@ namespace AxCCRIPAddress6
         /// Null until AttachInterfaces succeeds; every call into the control goes through this
         /// field.
         /// </summary>
-        private CCRIPAddress6._branorenIPAddress ocx;
+        private CCRIPAddress6._ccrpIPAddress ocx;
         private AxccrpIPAddressEventMulticaster eventMulticaster;
         /// <summary>
         /// Keeps the connection-point subscription so DetachSink can disconnect it.
         /// </summary>
         private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
 
-        private __branorenIPAddress_OLECompleteDragEventHandler
-            onOLECompleteDragEvent; // __branorenIPAddress_OLECompleteDragEventHandler
-        private __branorenIPAddress_OLEDragDropEventHandler onOLEDragDropEvent; // __branorenIPAddress_OLEDragDropEventHandler
-        private __branorenIPAddress_OLEStartDragEventHandler onOLEStartDragEvent; // __branorenIPAddress_OLEStartDragEventHandler
-        private __branorenIPAddress_OLESetDataEventHandler onOLESetDataEvent; // __branorenIPAddress_OLESetDataEventHandler
-        private __branorenIPAddress_OLEGiveFeedbackEventHandler onOLEGiveFeedbackEvent;
-        // __branorenIPAddress_OLEGiveFeedbackEventHandler
-        private __branorenIPAddress_OLEDragOverEventHandler onOLEDragOverEvent; // __branorenIPAddress_OLEDragOverEventHandler
-        private __branorenIPAddress_KeyUpEventHandler onKeyUpEventEvent; // __branorenIPAddress_KeyUpEventHandler
-        private __branorenIPAddress_KeyPressEventHandler onKeyPressEventEvent; // __branorenIPAddress_KeyPressEventHandler
-        private __branorenIPAddress_KeyDownEventHandler onKeyDownEventEvent; // __branorenIPAddress_KeyDownEventHandler
-        private __branorenIPAddress_MouseUpEventHandler onMouseUpEventEvent; // __branorenIPAddress_MouseUpEventHandler
-        private __branorenIPAddress_MouseMoveEventHandler onMouseMoveEventEvent; // __branorenIPAddress_MouseMoveEventHandler
-        private __branorenIPAddress_MouseDownEventHandler onMouseDownEventEvent; // __branorenIPAddress_MouseDownEventHandler
+        private __ccrpIPAddress_OLECompleteDragEventHandler
+            onOLECompleteDragEvent; // __ccrpIPAddress_OLECompleteDragEventHandler
+        private __ccrpIPAddress_OLEDragDropEventHandler onOLEDragDropEvent; // __ccrpIPAddress_OLEDragDropEventHandler
+        private __ccrpIPAddress_OLEStartDragEventHandler onOLEStartDragEvent; // __ccrpIPAddress_OLEStartDragEventHandler
+        private __ccrpIPAddress_OLESetDataEventHandler onOLESetDataEvent; // __ccrpIPAddress_OLESetDataEventHandler
+        private __ccrpIPAddress_OLEGiveFeedbackEventHandler onOLEGiveFeedbackEvent;
+        // __ccrpIPAddress_OLEGiveFeedbackEventHandler
+        private __ccrpIPAddress_OLEDragOverEventHandler onOLEDragOverEvent; // __ccrpIPAddress_OLEDragOverEventHandler
+        private __ccrpIPAddress_KeyUpEventHandler onKeyUpEventEvent; // __ccrpIPAddress_KeyUpEventHandler
+        private __ccrpIPAddress_KeyPressEventHandler onKeyPressEventEvent; // __ccrpIPAddress_KeyPressEventHandler
+        private __ccrpIPAddress_KeyDownEventHandler onKeyDownEventEvent; // __ccrpIPAddress_KeyDownEventHandler
+        private __ccrpIPAddress_MouseUpEventHandler onMouseUpEventEvent; // __ccrpIPAddress_MouseUpEventHandler
+        private __ccrpIPAddress_MouseMoveEventHandler onMouseMoveEventEvent; // __ccrpIPAddress_MouseMoveEventHandler
+        private __ccrpIPAddress_MouseDownEventHandler onMouseDownEventEvent; // __ccrpIPAddress_MouseDownEventHandler
         private EventHandler onDblClickEvent;
         private EventHandler onClickEventEvent;
-        private __branorenIPAddress_FieldGotFocusEventHandler onFieldGotFocusEvent; // __branorenIPAddress_FieldGotFocusEventHandler
-        private __branorenIPAddress_FieldLostFocusEventHandler onFieldLostFocusEvent; // __branorenIPAddress_FieldLostFocusEventHandler
-        private __branorenIPAddress_ChangeEventHandler onChangeEvent; // __branorenIPAddress_ChangeEventHandler
+        private __ccrpIPAddress_FieldGotFocusEventHandler onFieldGotFocusEvent; // __ccrpIPAddress_FieldGotFocusEventHandler
+        private __ccrpIPAddress_FieldLostFocusEventHandler onFieldLostFocusEvent; // __ccrpIPAddress_FieldLostFocusEventHandler
+        private __ccrpIPAddress_ChangeEventHandler onChangeEvent; // __ccrpIPAddress_ChangeEventHandler
 
         /// <summary>
         /// This CLSID must match the ClsidAttribute on the class; AxHost uses it to create the
@@ -300,7 +300,7 @@ namespace AxCCRIPAddress6
         }
 
 
-        public event __branorenIPAddress_OLECompleteDragEventHandler OLECompleteDrag
+        public event __ccrpIPAddress_OLECompleteDragEventHandler OLECompleteDrag
         {
             // Synchronized accessors lock on this instance, so adding and removing handlers from
             // several threads cannot lose a subscription. All events below follow the same
@@ -311,7 +311,7 @@ namespace AxCCRIPAddress6
             remove { onOLECompleteDragEvent -= value; }
         }
 
-        public event __branorenIPAddress_OLEDragDropEventHandler OLEDragDrop
+        public event __ccrpIPAddress_OLEDragDropEventHandler OLEDragDrop
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onOLEDragDropEvent += value; }
@@ -319,7 +319,7 @@ namespace AxCCRIPAddress6
             remove { onOLEDragDropEvent -= value; }
         }
 
-        public event __branorenIPAddress_OLEStartDragEventHandler OLEStartDrag
+        public event __ccrpIPAddress_OLEStartDragEventHandler OLEStartDrag
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onOLEStartDragEvent += value; }
@@ -327,7 +327,7 @@ namespace AxCCRIPAddress6
             remove { onOLEStartDragEvent -= value; }
         }
 
-        public event __branorenIPAddress_OLESetDataEventHandler OLESetData
+        public event __ccrpIPAddress_OLESetDataEventHandler OLESetData
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onOLESetDataEvent += value; }
@@ -335,7 +335,7 @@ namespace AxCCRIPAddress6
             remove { onOLESetDataEvent -= value; }
         }
 
-        public event __branorenIPAddress_OLEGiveFeedbackEventHandler OLEGiveFeedback
+        public event __ccrpIPAddress_OLEGiveFeedbackEventHandler OLEGiveFeedback
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onOLEGiveFeedbackEvent += value; }
@@ -343,7 +343,7 @@ namespace AxCCRIPAddress6
             remove { onOLEGiveFeedbackEvent -= value; }
         }
 
-        public event __branorenIPAddress_OLEDragOverEventHandler OLEDragOver
+        public event __ccrpIPAddress_OLEDragOverEventHandler OLEDragOver
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onOLEDragOverEvent += value; }
@@ -351,7 +351,7 @@ namespace AxCCRIPAddress6
             remove { onOLEDragOverEvent -= value; }
         }
 
-        public event __branorenIPAddress_KeyUpEventHandler KeyUpEvent
+        public event __ccrpIPAddress_KeyUpEventHandler KeyUpEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onKeyUpEventEvent += value; }
@@ -359,7 +359,7 @@ namespace AxCCRIPAddress6
             remove { onKeyUpEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_KeyPressEventHandler KeyPressEvent
+        public event __ccrpIPAddress_KeyPressEventHandler KeyPressEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onKeyPressEventEvent += value; }
@@ -367,7 +367,7 @@ namespace AxCCRIPAddress6
             remove { onKeyPressEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_KeyDownEventHandler KeyDownEvent
+        public event __ccrpIPAddress_KeyDownEventHandler KeyDownEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onKeyDownEventEvent += value; }
@@ -375,7 +375,7 @@ namespace AxCCRIPAddress6
             remove { onKeyDownEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_MouseUpEventHandler MouseUpEvent
+        public event __ccrpIPAddress_MouseUpEventHandler MouseUpEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onMouseUpEventEvent += value; }
@@ -383,7 +383,7 @@ namespace AxCCRIPAddress6
             remove { onMouseUpEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_MouseMoveEventHandler MouseMoveEvent
+        public event __ccrpIPAddress_MouseMoveEventHandler MouseMoveEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onMouseMoveEventEvent += value; }
@@ -391,7 +391,7 @@ namespace AxCCRIPAddress6
             remove { onMouseMoveEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_MouseDownEventHandler MouseDownEvent
+        public event __ccrpIPAddress_MouseDownEventHandler MouseDownEvent
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onMouseDownEventEvent += value; }
@@ -415,7 +415,7 @@ namespace AxCCRIPAddress6
             remove { onClickEventEvent -= value; }
         }
 
-        public event __branorenIPAddress_FieldGotFocusEventHandler FieldGotFocus
+        public event __ccrpIPAddress_FieldGotFocusEventHandler FieldGotFocus
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onFieldGotFocusEvent += value; }
@@ -423,7 +423,7 @@ namespace AxCCRIPAddress6
             remove { onFieldGotFocusEvent -= value; }
         }
 
-        public event __branorenIPAddress_FieldLostFocusEventHandler FieldLostFocus
+        public event __ccrpIPAddress_FieldLostFocusEventHandler FieldLostFocus
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onFieldLostFocusEvent += value; }
@@ -431,7 +431,7 @@ namespace AxCCRIPAddress6
             remove { onFieldLostFocusEvent -= value; }
         }
 
-        public event __branorenIPAddress_ChangeEventHandler Change
+        public event __ccrpIPAddress_ChangeEventHandler Change
         {
             [MethodImpl(MethodImplOptions.Synchronized)]
             add { onChangeEvent += value; }
@@ -606,11 +606,11 @@ namespace AxCCRIPAddress6
                 // The multicaster is created before the connection point so it exists by the time
                 // the control starts firing events into it.
                 eventMulticaster = new AxccrpIPAddressEventMulticaster(this);
-                // Subscribes the multicaster to the control's __branorenIPAddress event interface. Any
+                // Subscribes the multicaster to the control's __ccrpIPAddress event interface. Any
                 // exception here is swallowed, so if the connection fails the control still works
                 // but none of the events below are ever raised.
                 cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(ocx, eventMulticaster,
-                    typeof(CCRIPAddress6.__branorenIPAddress));
+                    typeof(CCRIPAddress6.__ccrpIPAddress));
             }
             catch (Exception ignored)
             {
@@ -637,7 +637,7 @@ namespace AxCCRIPAddress6
                 // Every wrapper member depends on this cast. If it fails the exception is
                 // swallowed and ocx stays null, so each property and method that checks ocx then
                 // throws InvalidActiveXStateException instead of calling the control.
-                ocx = (CCRIPAddress6._branorenIPAddress)GetOcx();
+                ocx = (CCRIPAddress6._ccrpIPAddress)GetOcx();
             }
             catch (Exception ignored)
             {
@@ -648,73 +648,73 @@ namespace AxCCRIPAddress6
         /// Called by the multicaster when the control fires the event. With no subscribers nothing
         /// happens; the same holds for every Raise method below.
         /// </summary>
-        internal void RaiseOnOLECompleteDrag(object sender, __branorenIPAddress_OLECompleteDragEvent e)
+        internal void RaiseOnOLECompleteDrag(object sender, __ccrpIPAddress_OLECompleteDragEvent e)
         {
             if (onOLECompleteDragEvent != null)
                 onOLECompleteDragEvent(sender, e);
         }
 
-        internal void RaiseOnOLEDragDrop(object sender, __branorenIPAddress_OLEDragDropEvent e)
+        internal void RaiseOnOLEDragDrop(object sender, __ccrpIPAddress_OLEDragDropEvent e)
         {
             if (onOLEDragDropEvent != null)
                 onOLEDragDropEvent(sender, e);
         }
 
-        internal void RaiseOnOLEStartDrag(object sender, __branorenIPAddress_OLEStartDragEvent e)
+        internal void RaiseOnOLEStartDrag(object sender, __ccrpIPAddress_OLEStartDragEvent e)
         {
             if (onOLEStartDragEvent != null)
                 onOLEStartDragEvent(sender, e);
         }
 
-        internal void RaiseOnOLESetData(object sender, __branorenIPAddress_OLESetDataEvent e)
+        internal void RaiseOnOLESetData(object sender, __ccrpIPAddress_OLESetDataEvent e)
         {
             if (onOLESetDataEvent != null)
                 onOLESetDataEvent(sender, e);
         }
 
-        internal void RaiseOnOLEGiveFeedback(object sender, __branorenIPAddress_OLEGiveFeedbackEvent e)
+        internal void RaiseOnOLEGiveFeedback(object sender, __ccrpIPAddress_OLEGiveFeedbackEvent e)
         {
             if (onOLEGiveFeedbackEvent != null)
                 onOLEGiveFeedbackEvent(sender, e);
         }
 
-        internal void RaiseOnOLEDragOver(object sender, __branorenIPAddress_OLEDragOverEvent e)
+        internal void RaiseOnOLEDragOver(object sender, __ccrpIPAddress_OLEDragOverEvent e)
         {
             if (onOLEDragOverEvent != null)
                 onOLEDragOverEvent(sender, e);
         }
 
-        internal void RaiseOnKeyUpEvent(object sender, __branorenIPAddress_KeyUpEvent e)
+        internal void RaiseOnKeyUpEvent(object sender, __ccrpIPAddress_KeyUpEvent e)
         {
             if (onKeyUpEventEvent != null)
                 onKeyUpEventEvent(sender, e);
         }
 
-        internal void RaiseOnKeyPressEvent(object sender, __branorenIPAddress_KeyPressEvent e)
+        internal void RaiseOnKeyPressEvent(object sender, __ccrpIPAddress_KeyPressEvent e)
         {
             if (onKeyPressEventEvent != null)
                 onKeyPressEventEvent(sender, e);
         }
 
-        internal void RaiseOnKeyDownEvent(object sender, __branorenIPAddress_KeyDownEvent e)
+        internal void RaiseOnKeyDownEvent(object sender, __ccrpIPAddress_KeyDownEvent e)
         {
             if (onKeyDownEventEvent != null)
                 onKeyDownEventEvent(sender, e);
         }
 
-        internal void RaiseOnMouseUpEvent(object sender, __branorenIPAddress_MouseUpEvent e)
+        internal void RaiseOnMouseUpEvent(object sender, __ccrpIPAddress_MouseUpEvent e)
         {
             if (onMouseUpEventEvent != null)
                 onMouseUpEventEvent(sender, e);
         }
 
-        internal void RaiseOnMouseMoveEvent(object sender, __branorenIPAddress_MouseMoveEvent e)
+        internal void RaiseOnMouseMoveEvent(object sender, __ccrpIPAddress_MouseMoveEvent e)
         {
             if (onMouseMoveEventEvent != null)
                 onMouseMoveEventEvent(sender, e);
         }
 
-        internal void RaiseOnMouseDownEvent(object sender, __branorenIPAddress_MouseDownEvent e)
+        internal void RaiseOnMouseDownEvent(object sender, __ccrpIPAddress_MouseDownEvent e)
         {
             if (onMouseDownEventEvent != null)
                 onMouseDownEventEvent(sender, e);
@@ -735,19 +735,19 @@ namespace AxCCRIPAddress6
                 onClickEventEvent(sender, e);
         }
 
-        internal void RaiseOnFieldGotFocus(object sender, __branorenIPAddress_FieldGotFocusEvent e)
+        internal void RaiseOnFieldGotFocus(object sender, __ccrpIPAddress_FieldGotFocusEvent e)
         {
             if (onFieldGotFocusEvent != null)
                 onFieldGotFocusEvent(sender, e);
         }
 
-        internal void RaiseOnFieldLostFocus(object sender, __branorenIPAddress_FieldLostFocusEvent e)
+        internal void RaiseOnFieldLostFocus(object sender, __ccrpIPAddress_FieldLostFocusEvent e)
         {
             if (onFieldLostFocusEvent != null)
                 onFieldLostFocusEvent(sender, e);
         }
 
-        internal void RaiseOnChange(object sender, __branorenIPAddress_ChangeEvent e)
+        internal void RaiseOnChange(object sender, __ccrpIPAddress_ChangeEvent e)
         {
             if (onChangeEvent != null)
                 onChangeEvent(sender, e);
@@ -758,11 +758,11 @@ namespace AxCCRIPAddress6
     /// Event data classes hold the arguments the control passed, as public fields, in the order of
     /// their constructor parameters.
     /// </summary>
-    public class __branorenIPAddress_OLECompleteDragEvent
+    public class __ccrpIPAddress_OLECompleteDragEvent
     {
         public int effect;
 
-        public __branorenIPAddress_OLECompleteDragEvent(int effect)
+        public __ccrpIPAddress_OLECompleteDragEvent(int effect)
         {
             this.effect = effect;
         }
@@ -772,7 +772,7 @@ namespace AxCCRIPAddress6
     /// Button and shift are 16-bit values from the control; x and y are floating point coordinates
     /// as the control reports them.
     /// </summary>
-    public class __branorenIPAddress_OLEDragDropEvent
+    public class __ccrpIPAddress_OLEDragDropEvent
     {
         public VBRUN.DataObject data;
         public int effect;
@@ -781,7 +781,7 @@ namespace AxCCRIPAddress6
         public float x;
         public float y;
 
-        public __branorenIPAddress_OLEDragDropEvent(VBRUN.DataObject data, int effect, System.Int16 button,
+        public __ccrpIPAddress_OLEDragDropEvent(VBRUN.DataObject data, int effect, System.Int16 button,
             System.Int16 shift, float x, float y)
         {
             this.data = data;
@@ -793,43 +793,43 @@ namespace AxCCRIPAddress6
         }
     }
 
-    public class __branorenIPAddress_OLEStartDragEvent
+    public class __ccrpIPAddress_OLEStartDragEvent
     {
         public VBRUN.DataObject data;
         public int allowedEffects;
 
-        public __branorenIPAddress_OLEStartDragEvent(VBRUN.DataObject data, int allowedEffects)
+        public __ccrpIPAddress_OLEStartDragEvent(VBRUN.DataObject data, int allowedEffects)
         {
             this.data = data;
             this.allowedEffects = allowedEffects;
         }
     }
 
-    public class __branorenIPAddress_OLESetDataEvent
+    public class __ccrpIPAddress_OLESetDataEvent
     {
         public VBRUN.DataObject data;
         public System.Int16 dataFormat;
 
-        public __branorenIPAddress_OLESetDataEvent(VBRUN.DataObject data, short dataFormat)
+        public __ccrpIPAddress_OLESetDataEvent(VBRUN.DataObject data, short dataFormat)
         {
             this.data = data;
             this.dataFormat = dataFormat;
         }
     }
 
-    public class __branorenIPAddress_OLEGiveFeedbackEvent
+    public class __ccrpIPAddress_OLEGiveFeedbackEvent
     {
         public int effect;
         public bool defaultCursors;
 
-        public __branorenIPAddress_OLEGiveFeedbackEvent(int effect, bool defaultCursors)
+        public __ccrpIPAddress_OLEGiveFeedbackEvent(int effect, bool defaultCursors)
         {
             this.effect = effect;
             this.defaultCursors = defaultCursors;
         }
     }
 
-    public class __branorenIPAddress_OLEDragOverEvent
+    public class __ccrpIPAddress_OLEDragOverEvent
     {
         public VBRUN.DataObject data;
         public int effect;
@@ -842,7 +842,7 @@ namespace AxCCRIPAddress6
         /// </summary>
         public System.Int16 state;
 
-        public __branorenIPAddress_OLEDragOverEvent(VBRUN.DataObject data, int effect, short button, short shift, float x,
+        public __ccrpIPAddress_OLEDragOverEvent(VBRUN.DataObject data, int effect, short button, short shift, float x,
             float y, short state)
         {
             this.data = data;
@@ -855,19 +855,19 @@ namespace AxCCRIPAddress6
         }
     }
 
-    public class __branorenIPAddress_KeyUpEvent
+    public class __ccrpIPAddress_KeyUpEvent
     {
         public System.Int16 keyCode;
         public System.Int16 shift;
 
-        public __branorenIPAddress_KeyUpEvent(short keyCode, short shift)
+        public __ccrpIPAddress_KeyUpEvent(short keyCode, short shift)
         {
             this.keyCode = keyCode;
             this.shift = shift;
         }
     }
 
-    public class __branorenIPAddress_KeyPressEvent
+    public class __ccrpIPAddress_KeyPressEvent
     {
         /// <summary>
         /// The key press carries a single 16-bit character code, unlike key down and key up, which
@@ -875,32 +875,32 @@ namespace AxCCRIPAddress6
         /// </summary>
         public System.Int16 keyAscii;
 
-        public __branorenIPAddress_KeyPressEvent(short keyAscii)
+        public __ccrpIPAddress_KeyPressEvent(short keyAscii)
         {
             this.keyAscii = keyAscii;
         }
     }
 
-    public class __branorenIPAddress_KeyDownEvent
+    public class __ccrpIPAddress_KeyDownEvent
     {
         public System.Int16 keyCode;
         public System.Int16 shift;
 
-        public __branorenIPAddress_KeyDownEvent(short keyCode, short shift)
+        public __ccrpIPAddress_KeyDownEvent(short keyCode, short shift)
         {
             this.keyCode = keyCode;
             this.shift = shift;
         }
     }
 
-    public class __branorenIPAddress_MouseUpEvent
+    public class __ccrpIPAddress_MouseUpEvent
     {
         public System.Int16 button;
         public System.Int16 shift;
         public float x;
         public float y;
 
-        public __branorenIPAddress_MouseUpEvent(short button, short shift, float x, float y)
+        public __ccrpIPAddress_MouseUpEvent(short button, short shift, float x, float y)
         {
             this.button = button;
             this.shift = shift;
@@ -909,14 +909,14 @@ namespace AxCCRIPAddress6
         }
     }
 
-    public class __branorenIPAddress_MouseMoveEvent
+    public class __ccrpIPAddress_MouseMoveEvent
     {
         public System.Int16 button;
         public System.Int16 shift;
         public float x;
         public float y;
 
-        public __branorenIPAddress_MouseMoveEvent(short button, short shift, float x, float y)
+        public __ccrpIPAddress_MouseMoveEvent(short button, short shift, float x, float y)
         {
             this.button = button;
             this.shift = shift;
@@ -925,14 +925,14 @@ namespace AxCCRIPAddress6
         }
     }
 
-    public class __branorenIPAddress_MouseDownEvent
+    public class __ccrpIPAddress_MouseDownEvent
     {
         public System.Int16 button;
         public System.Int16 shift;
         public float x;
         public float y;
 
-        public __branorenIPAddress_MouseDownEvent(short button, short shift, float x, float y)
+        public __ccrpIPAddress_MouseDownEvent(short button, short shift, float x, float y)
         {
             this.button = button;
             this.shift = shift;
@@ -941,17 +941,17 @@ namespace AxCCRIPAddress6
         }
     }
 
-    public class __branorenIPAddress_FieldGotFocusEvent
+    public class __ccrpIPAddress_FieldGotFocusEvent
     {
         public CCRIPAddress6.Field field;
 
-        public __branorenIPAddress_FieldGotFocusEvent(CCRIPAddress6.Field field)
+        public __ccrpIPAddress_FieldGotFocusEvent(CCRIPAddress6.Field field)
         {
             this.field = field;
         }
     }
 
-    public class __branorenIPAddress_FieldLostFocusEvent
+    public class __ccrpIPAddress_FieldLostFocusEvent
     {
         public CCRIPAddress6.Field field;
         /// <summary>
@@ -960,18 +960,18 @@ namespace AxCCRIPAddress6
         /// </summary>
         public int value;
 
-        public __branorenIPAddress_FieldLostFocusEvent(CCRIPAddress6.Field field, int value)
+        public __ccrpIPAddress_FieldLostFocusEvent(CCRIPAddress6.Field field, int value)
         {
             this.field = field;
             this.value = value;
         }
     }
 
-    public class __branorenIPAddress_ChangeEvent
+    public class __ccrpIPAddress_ChangeEvent
     {
         public CCRIPAddress6.Field field;
 
-        public __branorenIPAddress_ChangeEvent(CCRIPAddress6.Field field)
+        public __ccrpIPAddress_ChangeEvent(CCRIPAddress6.Field field)
         {
             this.field = field;
         }

@@ -1,7 +1,7 @@
 namespace AxCCRIPAddress6
 {
-    // Multicaster for branorenIPAddress events
-    public class AxccrpIPAddressEventMulticaster : CCRIPAddress6.__branorenIPAddress
+    // Multicaster for ccrpIPAddress events
+    public class AxccrpIPAddressEventMulticaster : CCRIPAddress6.__ccrpIPAddress
     {
         /// <summary>
         /// Every handler dereferences this, so it must be set before the control raises its first
@@ -19,7 +19,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLECompleteDrag(ref int effect)
         {
-            __branorenIPAddress_OLECompleteDragEvent e = new __branorenIPAddress_OLECompleteDragEvent(effect);
+            __ccrpIPAddress_OLECompleteDragEvent e = new __ccrpIPAddress_OLECompleteDragEvent(effect);
             // The wrapper is passed as sender, so handlers see the hosting control rather than
             // this sink.
             parent.RaiseOnOLECompleteDrag(parent, e);
@@ -31,7 +31,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLEDragDrop(ref VBRUN.DataObject data, ref int effect, ref short button, ref short shift, ref float x, ref float y)
         {
-            __branorenIPAddress_OLEDragDropEvent e = new __branorenIPAddress_OLEDragDropEvent(data, effect, button, shift, x, y);
+            __ccrpIPAddress_OLEDragDropEvent e = new __ccrpIPAddress_OLEDragDropEvent(data, effect, button, shift, x, y);
             parent.RaiseOnOLEDragDrop(parent, e);
             // The DataObject reference itself is copied back, so a handler may replace it, not
             // only change its contents.
@@ -45,7 +45,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLEStartDrag(ref VBRUN.DataObject data, ref int allowedEffects)
         {
-            __branorenIPAddress_OLEStartDragEvent e = new __branorenIPAddress_OLEStartDragEvent(data, allowedEffects);
+            __ccrpIPAddress_OLEStartDragEvent e = new __ccrpIPAddress_OLEStartDragEvent(data, allowedEffects);
             parent.RaiseOnOLEStartDrag(parent, e);
             data = e.data;
             allowedEffects = e.allowedEffects;
@@ -53,7 +53,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLESetData(ref VBRUN.DataObject data, ref short dataFormat)
         {
-            __branorenIPAddress_OLESetDataEvent e = new __branorenIPAddress_OLESetDataEvent(data, dataFormat);
+            __ccrpIPAddress_OLESetDataEvent e = new __ccrpIPAddress_OLESetDataEvent(data, dataFormat);
             parent.RaiseOnOLESetData(parent, e);
             data = e.data;
             dataFormat = e.dataFormat;
@@ -61,7 +61,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLEGiveFeedback(ref int effect, ref bool defaultCursors)
         {
-            __branorenIPAddress_OLEGiveFeedbackEvent e = new __branorenIPAddress_OLEGiveFeedbackEvent(effect, defaultCursors);
+            __ccrpIPAddress_OLEGiveFeedbackEvent e = new __ccrpIPAddress_OLEGiveFeedbackEvent(effect, defaultCursors);
             parent.RaiseOnOLEGiveFeedback(parent, e);
             effect = e.effect;
             defaultCursors = e.defaultCursors;
@@ -69,7 +69,7 @@ namespace AxCCRIPAddress6
 
         public virtual void OLEDragOver(ref VBRUN.DataObject data, ref int effect, ref short button, ref short shift, ref float x, ref float y, ref short state)
         {
-            __branorenIPAddress_OLEDragOverEvent e = new __branorenIPAddress_OLEDragOverEvent(data, effect, button, shift, x, y, state);
+            __ccrpIPAddress_OLEDragOverEvent e = new __ccrpIPAddress_OLEDragOverEvent(data, effect, button, shift, x, y, state);
             parent.RaiseOnOLEDragOver(parent, e);
             data = e.data;
             effect = e.effect;
@@ -82,7 +82,7 @@ namespace AxCCRIPAddress6
 
         public virtual void KeyUp(ref short keyCode, ref short shift)
         {
-            __branorenIPAddress_KeyUpEvent e = new __branorenIPAddress_KeyUpEvent(keyCode, shift);
+            __ccrpIPAddress_KeyUpEvent e = new __ccrpIPAddress_KeyUpEvent(keyCode, shift);
             parent.RaiseOnKeyUpEvent(parent, e);
             keyCode = e.keyCode;
             shift = e.shift;
@@ -90,7 +90,7 @@ namespace AxCCRIPAddress6
 
         public virtual void KeyPress(ref short keyAscii)
         {
-            __branorenIPAddress_KeyPressEvent e = new __branorenIPAddress_KeyPressEvent(keyAscii);
+            __ccrpIPAddress_KeyPressEvent e = new __ccrpIPAddress_KeyPressEvent(keyAscii);
             parent.RaiseOnKeyPressEvent(parent, e);
             // The control receives whatever value the handlers leave in keyAscii.
             keyAscii = e.keyAscii;
@@ -98,7 +98,7 @@ namespace AxCCRIPAddress6
 
         public virtual void KeyDown(ref short keyCode, ref short shift)
         {
-            __branorenIPAddress_KeyDownEvent e = new __branorenIPAddress_KeyDownEvent(keyCode, shift);
+            __ccrpIPAddress_KeyDownEvent e = new __ccrpIPAddress_KeyDownEvent(keyCode, shift);
             parent.RaiseOnKeyDownEvent(parent, e);
             keyCode = e.keyCode;
             shift = e.shift;
@@ -106,7 +106,7 @@ namespace AxCCRIPAddress6
 
         public virtual void MouseUp(ref short button, ref short shift, ref float x, ref float y)
         {
-            __branorenIPAddress_MouseUpEvent e = new __branorenIPAddress_MouseUpEvent(button, shift, x, y);
+            __ccrpIPAddress_MouseUpEvent e = new __ccrpIPAddress_MouseUpEvent(button, shift, x, y);
             parent.RaiseOnMouseUpEvent(parent, e);
             button = e.button;
             shift = e.shift;
@@ -116,7 +116,7 @@ namespace AxCCRIPAddress6
 
         public virtual void MouseMove(ref short button, ref short shift, ref float x, ref float y)
         {
-            __branorenIPAddress_MouseMoveEvent e = new __branorenIPAddress_MouseMoveEvent(button, shift, x, y);
+            __ccrpIPAddress_MouseMoveEvent e = new __ccrpIPAddress_MouseMoveEvent(button, shift, x, y);
             parent.RaiseOnMouseMoveEvent(parent, e);
             button = e.button;
             shift = e.shift;
@@ -126,7 +126,7 @@ namespace AxCCRIPAddress6
 
         public virtual void MouseDown(ref short button, ref short shift, ref float x, ref float y)
         {
-            __branorenIPAddress_MouseDownEvent e = new __branorenIPAddress_MouseDownEvent(button, shift, x, y);
+            __ccrpIPAddress_MouseDownEvent e = new __ccrpIPAddress_MouseDownEvent(button, shift, x, y);
             parent.RaiseOnMouseDownEvent(parent, e);
             button = e.button;
             shift = e.shift;
@@ -150,14 +150,14 @@ namespace AxCCRIPAddress6
 
         public virtual void FieldGotFocus(ref CCRIPAddress6.Field field)
         {
-            __branorenIPAddress_FieldGotFocusEvent e = new __branorenIPAddress_FieldGotFocusEvent(field);
+            __ccrpIPAddress_FieldGotFocusEvent e = new __ccrpIPAddress_FieldGotFocusEvent(field);
             parent.RaiseOnFieldGotFocus(parent, e);
             field = e.field;
         }
 
         public virtual void FieldLostFocus(ref CCRIPAddress6.Field field, ref int value)
         {
-            __branorenIPAddress_FieldLostFocusEvent e = new __branorenIPAddress_FieldLostFocusEvent(field, value);
+            __ccrpIPAddress_FieldLostFocusEvent e = new __ccrpIPAddress_FieldLostFocusEvent(field, value);
             parent.RaiseOnFieldLostFocus(parent, e);
             field = e.field;
             // Both the field and its value are written back, so a handler can change the value the
@@ -167,7 +167,7 @@ namespace AxCCRIPAddress6
 
         public virtual void Change(ref CCRIPAddress6.Field field)
         {
-            __branorenIPAddress_ChangeEvent e = new __branorenIPAddress_ChangeEvent(field);
+            __ccrpIPAddress_ChangeEvent e = new __ccrpIPAddress_ChangeEvent(field);
             parent.RaiseOnChange(parent, e);
             field = e.field;
         }

@@ -2,107 +2,107 @@ namespace AxCCRIPAddress6 {
     using System.Windows.Forms;
 
     /// <summary>
-    ///Summary for __branorenIPAddress_ChangeEventHandler
+    ///Summary for __ccrpIPAddress_ChangeEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_ChangeEventHandler(object sender, __branorenIPAddress_ChangeEvent e);
+    public delegate void __ccrpIPAddress_ChangeEventHandler(object sender, __ccrpIPAddress_ChangeEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_FieldGotFocusEventHandler
+    ///Summary for __ccrpIPAddress_FieldGotFocusEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_FieldGotFocusEventHandler(object sender, __branorenIPAddress_FieldGotFocusEvent e);
+    public delegate void __ccrpIPAddress_FieldGotFocusEventHandler(object sender, __ccrpIPAddress_FieldGotFocusEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_FieldLostFocusEventHandler
+    ///Summary for __ccrpIPAddress_FieldLostFocusEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_FieldLostFocusEventHandler(object sender, __branorenIPAddress_FieldLostFocusEvent e);
+    public delegate void __ccrpIPAddress_FieldLostFocusEventHandler(object sender, __ccrpIPAddress_FieldLostFocusEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_KeyDownEventHandler
+    ///Summary for __ccrpIPAddress_KeyDownEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_KeyDownEventHandler(object sender, __branorenIPAddress_KeyDownEvent e);
+    public delegate void __ccrpIPAddress_KeyDownEventHandler(object sender, __ccrpIPAddress_KeyDownEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_KeyPressEventHandler
+    ///Summary for __ccrpIPAddress_KeyPressEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_KeyPressEventHandler(object sender, __branorenIPAddress_KeyPressEvent e);
+    public delegate void __ccrpIPAddress_KeyPressEventHandler(object sender, __ccrpIPAddress_KeyPressEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_KeyUpEventHandler
+    ///Summary for __ccrpIPAddress_KeyUpEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_KeyUpEventHandler(object sender, __branorenIPAddress_KeyUpEvent e);
+    public delegate void __ccrpIPAddress_KeyUpEventHandler(object sender, __ccrpIPAddress_KeyUpEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_MouseDownEventHandler
+    ///Summary for __ccrpIPAddress_MouseDownEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_MouseDownEventHandler(object sender, __branorenIPAddress_MouseDownEvent e);
+    public delegate void __ccrpIPAddress_MouseDownEventHandler(object sender, __ccrpIPAddress_MouseDownEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_MouseMoveEventHandler
+    ///Summary for __ccrpIPAddress_MouseMoveEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_MouseMoveEventHandler(object sender, __branorenIPAddress_MouseMoveEvent e);
+    public delegate void __ccrpIPAddress_MouseMoveEventHandler(object sender, __ccrpIPAddress_MouseMoveEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_MouseUpEventHandler
+    ///Summary for __ccrpIPAddress_MouseUpEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_MouseUpEventHandler(object sender, __branorenIPAddress_MouseUpEvent e);
+    public delegate void __ccrpIPAddress_MouseUpEventHandler(object sender, __ccrpIPAddress_MouseUpEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLECompleteDragEventHandler
+    ///Summary for __ccrpIPAddress_OLECompleteDragEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLECompleteDragEventHandler(object sender, __branorenIPAddress_OLECompleteDragEvent e);
+    public delegate void __ccrpIPAddress_OLECompleteDragEventHandler(object sender, __ccrpIPAddress_OLECompleteDragEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLEDragDropEventHandler
+    ///Summary for __ccrpIPAddress_OLEDragDropEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLEDragDropEventHandler(object sender, __branorenIPAddress_OLEDragDropEvent e);
+    public delegate void __ccrpIPAddress_OLEDragDropEventHandler(object sender, __ccrpIPAddress_OLEDragDropEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLEDragOverEventHandler
+    ///Summary for __ccrpIPAddress_OLEDragOverEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLEDragOverEventHandler(object sender, __branorenIPAddress_OLEDragOverEvent e);
+    public delegate void __ccrpIPAddress_OLEDragOverEventHandler(object sender, __ccrpIPAddress_OLEDragOverEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLEGiveFeedbackEventHandler
+    ///Summary for __ccrpIPAddress_OLEGiveFeedbackEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLEGiveFeedbackEventHandler(object sender, __branorenIPAddress_OLEGiveFeedbackEvent e);
+    public delegate void __ccrpIPAddress_OLEGiveFeedbackEventHandler(object sender, __ccrpIPAddress_OLEGiveFeedbackEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLESetDataEventHandler
+    ///Summary for __ccrpIPAddress_OLESetDataEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLESetDataEventHandler(object sender, __branorenIPAddress_OLESetDataEvent e);
+    public delegate void __ccrpIPAddress_OLESetDataEventHandler(object sender, __ccrpIPAddress_OLESetDataEvent e);
     
     /// <summary>
-    ///Summary for __branorenIPAddress_OLEStartDragEventHandler
+    ///Summary for __ccrpIPAddress_OLEStartDragEventHandler
     ///
     ///WARNING: This event handler must return void.
     /// </summary>
-    public delegate void __branorenIPAddress_OLEStartDragEventHandler(object sender, __branorenIPAddress_OLEStartDragEvent e);
+    public delegate void __ccrpIPAddress_OLEStartDragEventHandler(object sender, __ccrpIPAddress_OLEStartDragEvent e);
 }

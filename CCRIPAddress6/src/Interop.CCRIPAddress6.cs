@@ -8,41 +8,41 @@ namespace CCRIPAddress6
     /// reaches the class only through the event interface it implements.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
-    public sealed class __branorenIPAddress_SinkHelper : __branorenIPAddress {
+    public sealed class __ccrpIPAddress_SinkHelper : __ccrpIPAddress {
         
-        public __branorenIPAddress_OLECompleteDragEventHandler m_OLECompleteDragDelegate;
+        public __ccrpIPAddress_OLECompleteDragEventHandler m_OLECompleteDragDelegate;
         
-        public __branorenIPAddress_OLEDragDropEventHandler m_OLEDragDropDelegate;
+        public __ccrpIPAddress_OLEDragDropEventHandler m_OLEDragDropDelegate;
         
-        public __branorenIPAddress_OLEStartDragEventHandler m_OLEStartDragDelegate;
+        public __ccrpIPAddress_OLEStartDragEventHandler m_OLEStartDragDelegate;
         
-        public __branorenIPAddress_OLESetDataEventHandler m_OLESetDataDelegate;
+        public __ccrpIPAddress_OLESetDataEventHandler m_OLESetDataDelegate;
         
-        public __branorenIPAddress_OLEGiveFeedbackEventHandler m_OLEGiveFeedbackDelegate;
+        public __ccrpIPAddress_OLEGiveFeedbackEventHandler m_OLEGiveFeedbackDelegate;
         
-        public __branorenIPAddress_OLEDragOverEventHandler m_OLEDragOverDelegate;
+        public __ccrpIPAddress_OLEDragOverEventHandler m_OLEDragOverDelegate;
         
-        public __branorenIPAddress_KeyUpEventHandler m_KeyUpDelegate;
+        public __ccrpIPAddress_KeyUpEventHandler m_KeyUpDelegate;
         
-        public __branorenIPAddress_KeyPressEventHandler m_KeyPressDelegate;
+        public __ccrpIPAddress_KeyPressEventHandler m_KeyPressDelegate;
         
-        public __branorenIPAddress_KeyDownEventHandler m_KeyDownDelegate;
+        public __ccrpIPAddress_KeyDownEventHandler m_KeyDownDelegate;
         
-        public __branorenIPAddress_MouseUpEventHandler m_MouseUpDelegate;
+        public __ccrpIPAddress_MouseUpEventHandler m_MouseUpDelegate;
         
-        public __branorenIPAddress_MouseMoveEventHandler m_MouseMoveDelegate;
+        public __ccrpIPAddress_MouseMoveEventHandler m_MouseMoveDelegate;
         
-        public __branorenIPAddress_MouseDownEventHandler m_MouseDownDelegate;
+        public __ccrpIPAddress_MouseDownEventHandler m_MouseDownDelegate;
         
-        public __branorenIPAddress_DblClickEventHandler m_DblClickDelegate;
+        public __ccrpIPAddress_DblClickEventHandler m_DblClickDelegate;
         
-        public __branorenIPAddress_ClickEventHandler m_ClickDelegate;
+        public __ccrpIPAddress_ClickEventHandler m_ClickDelegate;
         
-        public __branorenIPAddress_FieldGotFocusEventHandler m_FieldGotFocusDelegate;
+        public __ccrpIPAddress_FieldGotFocusEventHandler m_FieldGotFocusDelegate;
         
-        public __branorenIPAddress_FieldLostFocusEventHandler m_FieldLostFocusDelegate;
+        public __ccrpIPAddress_FieldLostFocusEventHandler m_FieldLostFocusDelegate;
         
-        public __branorenIPAddress_ChangeEventHandler m_ChangeDelegate;
+        public __ccrpIPAddress_ChangeEventHandler m_ChangeDelegate;
         
         /// <summary>
         /// Cookie for this sink's connection to the control; zero means not connected. It has to be
@@ -172,7 +172,7 @@ namespace CCRIPAddress6
         /// Internal, so only code in this assembly creates the sink. It starts unconnected, with no
         /// handlers set.
         /// </summary>
-        internal __branorenIPAddress_SinkHelper() {
+        internal __ccrpIPAddress_SinkHelper() {
             m_dwCookie = 0;
             m_OLECompleteDragDelegate = null;
             m_OLEDragDropDelegate = null;

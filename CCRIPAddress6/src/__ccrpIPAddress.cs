@@ -10,50 +10,50 @@ namespace CCRIPAddress6
     /// event method exactly, because the event sink marshals arguments through these signatures.
     /// </summary>
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_ChangeEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field);
+    public delegate void __ccrpIPAddress_ChangeEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_ClickEventHandler();
+    public delegate void __ccrpIPAddress_ClickEventHandler();
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_DblClickEventHandler();
+    public delegate void __ccrpIPAddress_DblClickEventHandler();
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_FieldGotFocusEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field);
+    public delegate void __ccrpIPAddress_FieldGotFocusEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_FieldLostFocusEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field, [In, Out] ref int Value);
+    public delegate void __ccrpIPAddress_FieldLostFocusEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref Field Field, [In, Out] ref int Value);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_KeyDownEventHandler([In, Out] ref short KeyCode, [In, Out] ref short Shift);
+    public delegate void __ccrpIPAddress_KeyDownEventHandler([In, Out] ref short KeyCode, [In, Out] ref short Shift);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_KeyPressEventHandler([In, Out] ref short KeyAscii);
+    public delegate void __ccrpIPAddress_KeyPressEventHandler([In, Out] ref short KeyAscii);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_KeyUpEventHandler([In, Out] ref short KeyCode, [In, Out] ref short Shift);
+    public delegate void __ccrpIPAddress_KeyUpEventHandler([In, Out] ref short KeyCode, [In, Out] ref short Shift);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_MouseDownEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
+    public delegate void __ccrpIPAddress_MouseDownEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_MouseMoveEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
+    public delegate void __ccrpIPAddress_MouseMoveEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_MouseUpEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
+    public delegate void __ccrpIPAddress_MouseUpEventHandler([In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLECompleteDragEventHandler([In, Out] ref int Effect);
+    public delegate void __ccrpIPAddress_OLECompleteDragEventHandler([In, Out] ref int Effect);
     /// <summary>
     /// The drag-and-drop events pass the data object from the VB6 runtime, VBRUN.DataObject, as a
     /// COM interface pointer.
     /// </summary>
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLEDragDropEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int Effect, [In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
+    public delegate void __ccrpIPAddress_OLEDragDropEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int Effect, [In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLEDragOverEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int Effect, [In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y, [In, Out] ref short State);
+    public delegate void __ccrpIPAddress_OLEDragOverEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int Effect, [In, Out] ref short Button, [In, Out] ref short Shift, [In, Out] ref float X, [In, Out] ref float y, [In, Out] ref short State);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLEGiveFeedbackEventHandler([In, Out] ref int Effect, [In, Out] ref bool DefaultCursors);
+    public delegate void __ccrpIPAddress_OLEGiveFeedbackEventHandler([In, Out] ref int Effect, [In, Out] ref bool DefaultCursors);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLESetDataEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref short DataFormat);
+    public delegate void __ccrpIPAddress_OLESetDataEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref short DataFormat);
     [ComVisible(false)]
-    public delegate void __branorenIPAddress_OLEStartDragEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int AllowedEffects);
+    public delegate void __ccrpIPAddress_OLEStartDragEventHandler([In, Out, MarshalAs(UnmanagedType.Interface)] ref VBRUN.DataObject Data, [In, Out] ref int AllowedEffects);
     /// <summary>
     /// Outgoing event interface, dispatch only. The control raises each event by DispId, so the
     /// ids, not the member order or names, are what must match the control.
     /// </summary>
     [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [Guid("2410FD3B-2F9D-11D3-B974-00C0DFE045F2"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport()]
-    public interface __branorenIPAddress
+    public interface __ccrpIPAddress
     {
         /// <summary>
         /// DispIds 1 to 3 are the control's own field events; Change reports which field changed.

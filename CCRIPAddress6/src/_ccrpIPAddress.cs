@@ -14,7 +14,7 @@ namespace CCRIPAddress6
     [Guid("48251A78-3DEF-4CAF-AA13-E891FF2D2230")]
     [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _branorenIPAddress
+    public interface _ccrpIPAddress
     {
         [DispId(-520)]
         ipaAppearanceConstants Appearance { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
