@@ -11,7 +11,7 @@ namespace AxOBVODEXMgr
     /// </summary>
     [ComImport()]
     [Guid("A2697C7D-BBD5-4D74-A31D-307594794C77")]
-    [TypeLibType(4240)]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface __OBVODEXManager
     {

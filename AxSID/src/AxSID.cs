@@ -129,7 +129,7 @@ namespace AxSID
 	/// delivery with no compile error.
 	/// </summary>
 	[ComImport()]
-	[TypeLibType((short)0x1090)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
 	[Guid("5B8F5B56-46F0-4928-96A5-2E37E9E07458")]
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	public interface __DVTSID
