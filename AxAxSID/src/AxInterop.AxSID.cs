@@ -332,7 +332,7 @@ namespace AxAxSID
                 }
                 // GetColorFromOleColor maps the stored OLE value onto a Color, so a system colour
                 // index stored by the control comes back as the matching system colour.
-                return ((System.Drawing.Color)(GetColorFromOleColor(this.ocx.BackColor)));
+                return GetColorFromOleColor(this.ocx.BackColor);
             }
             set
             {
@@ -357,7 +357,7 @@ namespace AxAxSID
                 {
                     throw new InvalidActiveXStateException("CtlForeColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((System.Drawing.Color)(GetColorFromOleColor(this.ocx.ForeColor)));
+                return GetColorFromOleColor(this.ocx.ForeColor);
             }
             set
             {

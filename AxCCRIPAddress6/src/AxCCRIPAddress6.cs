@@ -182,7 +182,7 @@ namespace AxCCRIPAddress6
                 // every read; a new Font object may be returned each time.
                 if (ocx != null && PropsValid())
                 {
-                    return (System.Drawing.Font)GetFontFromIFont(ocx.Font);
+                    return GetFontFromIFont(ocx.Font);
                 }
                 else
                 {
@@ -236,7 +236,7 @@ namespace AxCCRIPAddress6
 
                 // The control stores an OLE picture; it is converted to an Image on each read and
                 // back on each write.
-                return (System.Drawing.Image)GetPictureFromIPicture(ocx.MouseIcon);
+                return GetPictureFromIPicture(ocx.MouseIcon);
             }
             set
             {
@@ -549,7 +549,7 @@ namespace AxCCRIPAddress6
             }
 
             // The control returns an OLE color, converted here to a System.Drawing.Color.
-            return (System.Drawing.Color)GetColorFromOleColor(ocx.ForeColor);
+            return GetColorFromOleColor(ocx.ForeColor);
         }
 
         public virtual System.Int32 get_CurrentField()

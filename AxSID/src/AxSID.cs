@@ -226,19 +226,19 @@ namespace AxSID
 		[DispId(25)]
 		void OnStartStopTaskNak([In][Out] ref short nErrorCode);
 		/// <summary>
-		/// TypeLibFunc 0x40 hides WriteProperties, ReadProperties and InitProperties from type
+		/// TypeLibFunc FHidden hides WriteProperties, ReadProperties and InitProperties from type
 		/// browsers, but they are still dispatched by DispId 26–28 like the other events.
 		/// </summary>
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-		[TypeLibFunc((short)0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(26)]
 		void WriteProperties([MarshalAs(UnmanagedType.Interface)] [In][Out] ref VBRUN.PropertyBag PropBag);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-		[TypeLibFunc((short)0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(27)]
 		void ReadProperties([MarshalAs(UnmanagedType.Interface)] [In][Out] ref VBRUN.PropertyBag PropBag);
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-		[TypeLibFunc((short)0x40)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(28)]
 		void InitProperties();
 	}
