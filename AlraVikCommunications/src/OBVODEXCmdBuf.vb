@@ -27,8 +27,7 @@ Public Class OBVODEXCmdBuf
             Case ChannelType.Foreground
                 TransferMode = TransferModes.ASCII
                 Port = 3246
-                Dim EndLineChars() As Char = New Char() {"?"c, "!"c}
-                Me.EndLineChars = EndLineChars
+                Me.EndLineChars = New Char() {"?"c, "!"c}
                 pChannelType = Channel
             Case ChannelType.Background
                 TransferMode = TransferModes.Binary
@@ -36,14 +35,12 @@ Public Class OBVODEXCmdBuf
                 pChannelType = Channel
             Case ChannelType.DataLink
                 TransferMode = TransferModes.ASCII
-                Dim EndLineChars() As Char = New Char() {Chr(10), Chr(13)}
-                Me.EndLineChars = EndLineChars
+                Me.EndLineChars = New Char() {Chr(10), Chr(13)}
                 Port = 3247
                 pChannelType = Channel
             Case ChannelType.AdHoc
                 TransferMode = TransferModes.ASCII
-                Dim EndLineChars() As Char = New Char() {Chr(10), Chr(13)}
-                Me.EndLineChars = EndLineChars
+                Me.EndLineChars = New Char() {Chr(10), Chr(13)}
                 Port = 4000
                 pChannelType = Channel
         End Select
